@@ -1,0 +1,6 @@
+''' <summary>
+''' This class declares no members, so an instance holds no state.
+''' </summary>
+Public Class cMacro
+
+End Class
