@@ -234,4 +234,61 @@ Declare Function SendTabMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As
         tdyKeyAndTextToLower
         tdyTextToLower
     End Enum
+
 End Module
+
+Public Enum eADDR_MODE
+    AM_IMMEDIATE = 0
+    AM_ZERO_PAGE = 1
+    AM_ZERO_PAGE_X = 2
+    AM_ABSOLUTE = 3
+    AM_ABSOLUTE_X = 4
+    AM_ABSOLUTE_Y = 5
+    AM_PRE_IND_X = 6
+    AM_POST_IND_Y = 7
+    AM_ACCUMULATOR = 8
+    AM_RELATIVE = 9
+    AM_IMPLIED = 10
+    AM_INDIRECT = 11
+    AM_ZERO_PAGE_Y = 12
+End Enum
+
+Public Enum assyCaseOpts
+    casNormal = 0
+    casAllUp = 1
+    casTxtUp = 2
+    casAllLo = 4
+    casTxtLo = 5
+End Enum
+
+Public Enum enumCodeType
+    none = -1
+    snpSprites
+    snpCharacters
+    snpHiRes
+    snpSound
+    snpMisc
+    snpMCode
+    snpTerm
+End Enum
+
+Public Structure tInst
+    Public szInst As String
+    Public nAddrMode As Integer
+    Public nArgs As Integer
+End Structure
+
+Public Structure tConstant
+    Public sConstant As String
+    Public sValue As String
+End Structure
+
+Public Structure tPrgScreenCode
+    Public nCode As Byte
+    Public nCount As Integer
+End Structure
+
+Public Structure tTSRecord
+    Public byTrack As Byte
+    Public bySector As Byte
+End Structure

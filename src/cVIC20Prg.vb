@@ -113,7 +113,7 @@ Public Class CVIC20Prg
                 oOpenFileDialog.InitialDirectory = GetLastDirectory()
                 oOpenFileDialog.Filter = "Program files (*.prg)|*.prg|Disk Images (*.d64)|*.d64"
                 m_oBasic.LoadScreenCodes()
-                If oOpenFileDialog.ShowDialog(frmTrace) = Windows.Forms.DialogResult.OK Then
+                If oOpenFileDialog.ShowDialog(FrmMain) = Windows.Forms.DialogResult.OK Then
                     FileName = oOpenFileDialog.FileName
                 Else
                     Return "##NOFILE##"
@@ -713,7 +713,7 @@ NextChar:
             Dim oSaveFileDialog As SaveFileDialog = New SaveFileDialog
             oSaveFileDialog.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             oSaveFileDialog.Filter = "Program Files (*.prg)|*.prg|D64 Image (*.D64)|*.d64|All Files (*.*)|*.*"
-            Dim oCtrl As Form = frmTrace
+            Dim oCtrl As Form = FrmMain
 
             If oSaveFileDialog.ShowDialog(oCtrl) = Windows.Forms.DialogResult.OK Then
 

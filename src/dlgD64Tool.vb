@@ -28,7 +28,7 @@ Public Class dlgD64Tool
 
         dlgOpen.Filter = "Disk Images (*.d64)|*.d64"
 
-        If dlgOpen.ShowDialog(frmTrace) = Windows.Forms.DialogResult.OK Then
+        If dlgOpen.ShowDialog(FrmMain) = Windows.Forms.DialogResult.OK Then
             Dim szFile As String : szFile = dlgOpen.FileName
             If My.Computer.FileSystem.FileExists(szFile) Then
 
@@ -197,7 +197,7 @@ Public Class dlgD64Tool
 
         dlgOpen.Filter = "All Files (*.*)|*.*"
 
-        If dlgOpen.ShowDialog(frmTrace) = Windows.Forms.DialogResult.OK Then
+        If dlgOpen.ShowDialog(FrmMain) = Windows.Forms.DialogResult.OK Then
             Dim szFile As String : szFile = dlgOpen.FileName
             ' The chosen file is not used yet. Only a missing file produces a message.
             If My.Computer.FileSystem.FileExists(szFile) Then

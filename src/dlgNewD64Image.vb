@@ -531,7 +531,7 @@ Public Class dlgNewD64Image
         dlgSave.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
         dlgSave.Filter = "Disk Images (*.d64)|*.d64"
 
-        Dim dlgResult As System.Windows.Forms.DialogResult = dlgSave.ShowDialog(My.Forms.frmTrace)
+        Dim dlgResult As System.Windows.Forms.DialogResult = dlgSave.ShowDialog(My.Forms.FrmMain)
 
         If (dlgResult = Windows.Forms.DialogResult.OK) Then
             Dim szFilename As String = dlgSave.FileName

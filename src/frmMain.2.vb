@@ -1,15 +1,15 @@
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Dim m_oCharSet As CCharSet = New CCharSet
+    Friend m_oCharSet As CCharSet = New CCharSet
     ''' <summary>
     ''' VB array bounds are inclusive, so this holds 65536 bytes, indices 0 to 65535, one per 16-bit
     ''' address.
     ''' </summary>
     Dim m_byByteBuffer(65535) As Byte
     Friend resizeborderThickness As Integer = 5
-    Dim m_nChildWins As Integer = 0
-    Dim m_bDisplayingMemory As Boolean = False
+    Friend m_nChildWins As Integer = 0
+    Friend m_bDisplayingMemory As Boolean = False
 
     Public Sub New()
 

@@ -136,7 +136,7 @@ Partial Public Class frmProgram
             For i = 0 To szLines.GetUpperBound(0)
                 ' Only the first line that starts with the number is considered. If DATA is not
                 ' near its start, the search ends with an error instead of looking further.
-                If InStr(szLines(i), nLineNumber, CompareMethod.Text) = 1 Then
+                If InStr(szLines(i), CStr(nLineNumber), CompareMethod.Text) = 1 Then
                     ' "data" must start within the first five characters, leaving room for the
                     ' line number and a space. "10 DATA" has it at position 4.
                     If InStr(szLines(i), "data", CompareMethod.Text) > 0 And InStr(szLines(i), "data", CompareMethod.Text) < 6 Then
@@ -436,11 +436,11 @@ Partial Public Class frmProgram
     Private Sub CreateComments()
         'Method to create comments in the text for mulitple lines.
         Dim ScrollPos As Object
-        ScrollPos = GetScrollPos(txtProgram.Handle, SB_VERT)
-        If SetScrollPos(txtProgram.Handle, SB_VERT, ScrollPos, True) <> -1 Then
-            ' wParam carries SB_THUMBPOSITION in the low word and the position in the high word,
-            ' hence the multiply by &H10000. Position 5 gives &H50000 + SB_THUMBPOSITION.
-            PostMessageA(txtProgram.Handle, WM_VSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        ScrollPos = GetScrollPos(txtProgram.Handle, gSBS_VERT)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            ' wParam carries gSB_THUMBPOSITION in the low word and the position in the high word,
+            ' hence the multiply by &H10000. Position 5 gives &H50000 + gSB_THUMBPOSITION.
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -512,8 +512,8 @@ Partial Public Class frmProgram
             txtProgram.Text += szLines(nCount1) + vbCrLf
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, SB_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_HSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -542,9 +542,9 @@ Partial Public Class frmProgram
         'Method to remove comments from the text for mulitple lines. Created from the
         'CreateComments method.
         Dim ScrollPos As Object
-        ScrollPos = GetScrollPos(txtProgram.Handle, SB_VERT)
-        If SetScrollPos(txtProgram.Handle, SB_VERT, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_VSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        ScrollPos = GetScrollPos(txtProgram.Handle, gSBS_VERT)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -610,8 +610,8 @@ Partial Public Class frmProgram
             txtProgram.Text += szLines(nCount1) + vbCrLf
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, SB_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_HSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -685,9 +685,9 @@ Partial Public Class frmProgram
     Private Sub CreateAssemblerComments()
         'Method to create comments in the text for mulitple lines.
         Dim ScrollPos As Object
-        ScrollPos = GetScrollPos(txtProgram.Handle, SB_VERT)
-        If SetScrollPos(txtProgram.Handle, SB_VERT, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_VSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        ScrollPos = GetScrollPos(txtProgram.Handle, gSBS_VERT)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -724,8 +724,8 @@ Partial Public Class frmProgram
             txtProgram.Text += szLines(nCount1) + vbCrLf
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, SB_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_HSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -745,9 +745,9 @@ Partial Public Class frmProgram
         'Method to remove comments from the text for mulitple lines. Created from the
         'CreateComments method.
         Dim ScrollPos As Object
-        ScrollPos = GetScrollPos(txtProgram.Handle, SB_VERT)
-        If SetScrollPos(txtProgram.Handle, SB_VERT, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_VSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        ScrollPos = GetScrollPos(txtProgram.Handle, gSBS_VERT)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -788,8 +788,8 @@ Partial Public Class frmProgram
             txtProgram.Text += szLines(nCount1) + vbCrLf
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, SB_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, WM_HSCROLL, SB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
