@@ -2,7 +2,13 @@
 # Builds the program and its tests, then runs the tests with xunit's console runner under Mono and Xvfb.
 set -euo pipefail
 cd "$(dirname "$0")"
-dotnet build tests/VIC20PrgGen.Tests.vbproj -nologo -v q
+dotnet build tests/VIC20PrgGen.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all
+set +e
 xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-  tests/bin/Debug/net48/VIC20PrgGen.Tests.dll -noshadow -parallel none
+  tests/bin/Debug/net48/VIC20PrgGen.Tests.dll -noshadow -parallel none | tee /tmp/vic20prggen-tests.log
+rc=${PIPESTATUS[0]}
+set -e
+sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/vic20prggen-tests.log |
+  tail -1 | { read -r t e f s; echo "$((t - e - f - s)) passed, $((e + f)) failed, $s skipped"; }
+exit "$rc"

@@ -1,0 +1,64 @@
+''' <summary>
+''' Disk and tape images and the linker's output file, through the classes the program writes and
+''' reads them with.
+''' </summary>
+Public Class ImageTests
+
+    <Fact>
+    Public Sub D64ImageKeepsAProgramThatComesBackFromItsDirectory()
+        Dim szImage As String = Path.Combine(Path.GetTempPath(), "imgtest.d64")
+        Dim byPrg(599) As Byte
+        For i As Integer = 0 To byPrg.Length - 1
+            byPrg(i) = CByte(i Mod 251)
+        Next
+        Dim oNew As New cD64Image
+        oNew.CreateNewImage("TESTDISK", 26)
+        oNew.AddFile("HELLO", byPrg)
+        oNew.SaveImage(szImage)
+
+        Dim oRead As New cD64Image
+        oRead.GetPRGImage(szImage)
+        Dim lst As New ListBox
+        oRead.DisplayDirectory(lst)
+        Assert.Equal(1, lst.Items.Count)
+        Assert.StartsWith("HELLO", CStr(lst.Items(0)))
+        oRead.GetProgram(1)
+        Assert.Equal(byPrg, File.ReadAllBytes(My.Settings.cfgD64TempFile))
+    End Sub
+
+    <Fact>
+    Public Sub T64HeaderAcceptsOnlyAVic20TapeWithEntries()
+        Dim byHeader(63) As Byte
+        Dim byRecord(31) As Byte
+        Text.Encoding.ASCII.GetBytes("VIC20 tape image").CopyTo(byHeader, 0)
+        byHeader(34) = 1 : byHeader(36) = 1
+        byRecord(0) = 1 : byRecord(1) = 1 : byRecord(2) = &H1 : byRecord(3) = &H10
+        Dim oHeader As New CT64Header
+        Assert.True(oHeader.ReadHeader(New BinaryReader(New MemoryStream(byHeader))))
+        Dim oRecord As New CT64Record
+        oRecord.ReadRecord(New BinaryReader(New MemoryStream(byRecord)))
+        Assert.Equal(New Byte() {&H1, &H10}, oRecord.byStartAddress.Take(2).ToArray())
+
+        byHeader(36) = 0
+        Assert.False(New CT64Header().ReadHeader(New BinaryReader(New MemoryStream(byHeader))))
+        Text.Encoding.ASCII.GetBytes("C64S tape image  ").CopyTo(byHeader, 0)
+        byHeader(36) = 1
+        Assert.False(New CT64Header().ReadHeader(New BinaryReader(New MemoryStream(byHeader))))
+    End Sub
+
+    <Fact>
+    Public Sub LinkerFillsGapsWithNopsAndSavesTheLoadAddress()
+        Dim cPrgs As New Collection
+        Dim oFirst As New cPrg(&H1000)
+        oFirst.AddByte(&HA9) : oFirst.AddByte(&H1)
+        Dim oSecond As New cPrg(&H1004)
+        oSecond.AddByte(&H60)
+        cPrgs.Add(oFirst) : cPrgs.Add(oSecond)
+        Dim oLinker As New cLinker
+        oLinker.Link(cPrgs)
+        oLinker.Save("AUTOPRGFILE")
+        Dim szFile As String = FormTempAutoDirectoryName(My.Settings.cfgTempDir, My.Settings.cfgAutoPrg)
+        Assert.Equal(New Byte() {&H0, &H10, &HA9, &H1, &HEA, &HEA, &H60}, File.ReadAllBytes(szFile))
+    End Sub
+
+End Class
