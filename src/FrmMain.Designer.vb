@@ -719,6 +719,7 @@ Partial Class FrmMain
         Me.txtTrace.Font = New System.Drawing.Font("Lucida Console", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtTrace.Location = New System.Drawing.Point(0, 16)
         Me.txtTrace.Multiline = True
+        Me.txtTrace.ContextMenuStrip = Me.ContextStatusMenuStrip1
         Me.txtTrace.Name = "txtTrace"
         Me.txtTrace.ReadOnly = True
         Me.txtTrace.ScrollBars = System.Windows.Forms.ScrollBars.Both

@@ -168,4 +168,16 @@ Partial Public Class FrmMain
     Private startPoint As Point
     Private isInResizing As Boolean
 
+    ''' <summary>
+    ''' dlgCharEdit shows these and reads their results back.
+    ''' </summary>
+    Public dlgPalette As New dlgPalette
+    Public dlgGetCharData As New dlgGetCharData
+    Public dlgGetCharDataFromAssy As New dlgGetCharDataFromAssy
+
+    ''' <summary>
+    ''' Program type and file extension pairs, used to open and save the program windows.
+    ''' </summary>
+    Private ReadOnly m_aszFileTypes(,) As String = {{gszPrgBASIC, "bas"}, {gszPrgAssy, "asm"}, {gszPrgPBASIC, "prb"}, {gszPrgLibrary, "lib"}}
+
 End Class

@@ -199,22 +199,7 @@ Partial Public Class frmProgram
             Else
                 ToolStripMenuItemUserTools.Enabled = True
             End If
-            Dim szStatus As String = ""
-            Select Case My.Settings.cfgExpansion
-                Case 0
-                    szStatus = "Unexpanded VIC20"
-                Case 1
-                    szStatus = "VIC20 with 3K expansion"
-                Case 2
-                    szStatus = "VIC20 with 8K expansion"
-                Case 3
-                    szStatus = "VIC20 with 16K expansion"
-                Case 4
-                    szStatus = "VIC20 with 24K expansion"
-            End Select
-            With FrmMain
-                .ToolStripStatusLabelConfig.Text = "Current Configuration : " & szStatus
-            End With
+            FrmMain.UpdateConfigLabel()
 
         End If
 

@@ -1818,9 +1818,9 @@ LineComplete:
         Dim sTxt() As String
 
         'get the text
-        sTxt = frmProgram.txtProgram.Lines()
+        sTxt = CType(FrmMain.ActiveMdiChild, frmProgram).txtProgram.Lines()
         nErrorLine = 1
-        nNumberOfRows = frmProgram.txtProgram.Lines.GetUpperBound(0) + 1
+        nNumberOfRows = sTxt.GetUpperBound(0) + 1
 
         For i = 1 To nNumberOfRows - 1
             If Trim(sTxt(i)) <> "" And Val(sTxt(i)) > 0 Then

@@ -162,7 +162,7 @@ Public Class dlgCharDataGen
 
         ' Continues from the program's next line number when one is reported, else starts at 1000
         ' with a step of 10.
-        If My.Forms.frmProgram.GetNextLineNumberAndIncrement(nNextStart, nNextInc) = True Then
+        If TryCast(FrmMain.ActiveMdiChild, frmProgram)?.GetNextLineNumberAndIncrement(nNextStart, nNextInc) = True Then
             TxtStart.Text = CStr(nNextStart)
             TxtIncrement.Text = CStr(nNextInc)
         Else

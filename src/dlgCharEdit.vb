@@ -1757,7 +1757,7 @@ Public Class dlgCharEdit
     ''' </summary>
     Private Sub ToListingToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToListingToolStripMenuItem1.Click
         Dim dlgCharDataGen As dlgCharDataGen
-        dlgCharDataGen = New dlgCharDataGen(frmProgram.txtProgram)
+        dlgCharDataGen = New dlgCharDataGen(m_txtProgram)
         If dlgCharDataGen.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim nStartLine As Integer
             Dim nLineInc As Integer

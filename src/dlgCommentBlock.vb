@@ -79,7 +79,7 @@ Public Class dlgCommentBlock
         Dim LineNumber As Integer
         Dim LineInc As Integer
 
-        If frmProgram.GetNextLineNumberAndIncrement(LineNumber, LineInc) Then
+        If CType(FrmMain.ActiveMdiChild, frmProgram).GetNextLineNumberAndIncrement(LineNumber, LineInc) Then
             ' line number returned ok
             txtLineStart.Text = CStr(LineNumber)
             txtInc.Text = CStr(LineInc)

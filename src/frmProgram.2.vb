@@ -190,7 +190,7 @@ Partial Public Class frmProgram
             ' leaves e.Cancel unset, so the window still closes.
             Select Case nRes
                 Case MsgBoxResult.Yes
-                    FrmMain.SaveProgramAs(m_szProgType)
+                    FrmMain.SaveProgramAs(m_szProgType, Me)
                 Case MsgBoxResult.No
                     e.Cancel = False
                 Case MsgBoxResult.Cancel

@@ -406,7 +406,7 @@ Partial Public Class frmProgram
 #End Region
 
 #Region "User Tools"
-    Private Function BuildUserToolsMenu(ByVal whichMenu As ToolStripMenuItem) As Integer
+    Friend Shared Function BuildUserToolsMenu(ByVal whichMenu As ToolStripMenuItem) As Integer
         'Local variable(s) to hold information.
         Dim newSubMenu As ToolStripMenuItem
         Dim nCounter As Integer
@@ -638,7 +638,7 @@ Partial Public Class frmProgram
     ''' Click handler for items built by BuildUserToolsMenu. The item's Tag holds the tool
     ''' description.
     ''' </summary>
-    Private Sub RunUserTools(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Friend Shared Sub RunUserTools(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Code to read and launch external programs registered with the app.
         '(Menu "Tools").
         Dim nCounter As Integer
