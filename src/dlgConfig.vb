@@ -935,8 +935,9 @@ Public Class dlgConfig
     End Sub
 
     ''' <summary>
-    ''' The page is chosen by ListViewItem.ToString text, which has the form "ListViewItem:
-    ''' {Assembler}", so each case must match an item name added in Load exactly. This event also
+    ''' The page is chosen by the item text in .NET's ListViewItem.ToString form "ListViewItem:
+    ''' {Assembler}" (built here, as Mono's ToString leaves out the braces), so each case must
+    ''' match an item name added in Load exactly. This event also
     ''' fires when an item is deselected; the Count check skips that half.
     ''' </summary>
     Private Sub ListView1_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles ListView1.ItemSelectionChanged
@@ -946,7 +947,7 @@ Public Class dlgConfig
 
         If Me.ListView1.SelectedItems.Count <> 0 Then
             myItem = Me.ListView1.SelectedItems.Item(0)
-            myString = myItem.ToString()
+            myString = "ListViewItem: {" & myItem.Text & "}"
 
             ' Existing pages are cleared first so that only one page is in the dialog at a time.
             RemovePages()
