@@ -161,6 +161,10 @@ Partial Public Class FrmMain
         End Set
     End Property
 
+    ''' <summary>
+    ''' The program window in use; Nothing while the memory display or the disassembler is, and
+    ''' then the program toolbar and Save do nothing.
+    ''' </summary>
     Private Function ActiveProgram() As frmProgram
         Return TryCast(ActiveMdiChild, frmProgram)
     End Function
@@ -371,6 +375,7 @@ Partial Public Class FrmMain
 
     Private Sub ToolStripButton1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click, SaveToolStripMenuItem.Click
         Dim oChild As frmProgram = ActiveProgram()
+        If oChild Is Nothing Then Exit Sub
         If oChild.m_szFileName = "" Then
             SaveProgramAs(oChild.m_szProgType)
         Else
@@ -380,7 +385,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub SaveAsToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveAsToolStripMenuItem.Click
-        SaveProgramAs(ActiveProgram().m_szProgType)
+        If ActiveProgram() IsNot Nothing Then SaveProgramAs(ActiveProgram().m_szProgType)
     End Sub
 
     ''' <summary>
@@ -462,6 +467,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ToolStripButton4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
+        If ActiveProgram() Is Nothing Then Exit Sub
         If ActiveProgram().m_szProgType = gszPrgAssy Then
             ActiveProgram().ToFileToolStripMenuItem1_Click(sender, e)
         Else
@@ -474,6 +480,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ToolStripButton8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton8.Click
+        If ActiveProgram() Is Nothing Then Exit Sub
         If ActiveProgram().m_szProgType = gszPrgAssy Then
             ActiveProgram().ToolStripMenuItem1_Click(sender, e)
         Else
@@ -493,6 +500,7 @@ Partial Public Class FrmMain
     ''' Reformat Code; also called from a library window's Tools menu.
     ''' </summary>
     Public Sub ToolStripButton7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButton7.Click
+        If ActiveProgram() Is Nothing Then Exit Sub
         Select Case ActiveProgram().m_szProgType
             Case gszPrgBASIC
                 ActiveProgram().ToolStripMenuItemReformatBASCode_Click(sender, e)

@@ -61,7 +61,7 @@ Public Class FrmMainTests
 
         CloseNewest(oMain)
         CloseNewest(oMain)
-        Assert.True(oMain.ToolStripMain.Visible And Not oMain.ToolStripProgram.Visible And Not oMain.CascadeToolStripMenuItem.Enabled)
+        Assert.Equal("True False False", String.Join(" ", oMain.ToolStripMain.Visible, oMain.ToolStripProgram.Visible, oMain.CascadeToolStripMenuItem.Enabled))
     End Sub
 
     <Fact>
