@@ -246,11 +246,10 @@ Partial Public Class FrmMain
     End Sub
 
     Private Function FileFilter(ByVal szType As String) As String
-        Dim nType As Integer
-        For nType = 0 To m_aszFileTypes.GetUpperBound(0) - 1
-            If m_aszFileTypes(nType, 0) = szType Then Exit For
+        For nType As Integer = 0 To m_aszFileTypes.GetUpperBound(0)
+            If m_aszFileTypes(nType, 0) = szType Then Return szType & " files (*." & m_aszFileTypes(nType, 1) & ")|*." & m_aszFileTypes(nType, 1) & "|All Files (*.*)|*.*"
         Next
-        Return szType & " files (*." & m_aszFileTypes(nType, 1) & ")|*." & m_aszFileTypes(nType, 1) & "|All Files (*.*)|*.*"
+        Return "All Files (*.*)|*.*"
     End Function
 
     ''' <summary>
@@ -409,11 +408,12 @@ Partial Public Class FrmMain
             dlgPrintMemory.m_szStartAddress = If(dlgPrintMemory.m_szStartAddress, "1000")
             dlgPrintMemory.m_szEndAddress = If(dlgPrintMemory.m_szEndAddress, "1100")
             If dlgPrintMemory.ShowDialog() <> Windows.Forms.DialogResult.OK Then Return False
-            stringToPrint = ""
+            Dim sbText As New System.Text.StringBuilder
             ' One line of 8 bytes per address, as the range dialog asks for 8 byte boundaries
             For nAddr As Integer = Convert.ToInt32(dlgPrintMemory.m_szStartAddress, 16) To Convert.ToInt32(dlgPrintMemory.m_szEndAddress, 16) Step 8
-                stringToPrint &= nAddr.ToString("X4") & " : " & BitConverter.ToString(m_oMemory.m_byRAM, nAddr, Math.Min(8, 65536 - nAddr)).Replace("-", " ") & vbCrLf
+                sbText.Append(nAddr.ToString("X4") & " : " & BitConverter.ToString(m_oMemory.m_byRAM, nAddr, 8).Replace("-", " ") & vbCrLf)
             Next
+            stringToPrint = sbText.ToString
             m_prtFont = My.Settings.cfgMemFontName
         End If
         Return True
