@@ -630,18 +630,22 @@ Partial Public Class frmProgram
 		Handles txtProgram.MouseMove
 
 		' Option Compare Text makes these matches case-insensitive. Other program types get no
-		' tooltips.
-		Select Case m_szProgType
-			' ====================================
-			Case "BASIC"
-				ProcessBASICMouseMove()
-			' ====================================
-			Case "ASSY", "LIB"
-				If My.Settings.cfgShowAssyTooltip Then
-					ProcessASSYMouseMove()
-				End If
-			' ====================================
-		End Select
+		' tooltips. Mono's GetCharFromPosition throws IndexOutOfRangeException for a point past
+		' the end of a line; there is no tooltip then.
+		Try
+			Select Case m_szProgType
+				' ====================================
+				Case "BASIC"
+					ProcessBASICMouseMove()
+				' ====================================
+				Case "ASSY", "LIB"
+					If My.Settings.cfgShowAssyTooltip Then
+						ProcessASSYMouseMove()
+					End If
+				' ====================================
+			End Select
+		Catch ex As IndexOutOfRangeException
+		End Try
 
 	End Sub
 
