@@ -638,7 +638,7 @@ Partial Public Class frmProgram
     ''' Click handler for items built by BuildUserToolsMenu. The item's Tag holds the tool
     ''' description.
     ''' </summary>
-    Friend Shared Sub RunUserTools(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Shared Sub RunUserTools(ByVal sender As System.Object, ByVal e As System.EventArgs)
         'Code to read and launch external programs registered with the app.
         '(Menu "Tools").
         Dim nCounter As Integer
