@@ -4,6 +4,8 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build tests/VIC20PrgGen.Tests.vbproj -nologo -v q -clp:ErrorsOnly
 export MONO_IOMAP=all
+# A settings folder of its own, so that each run starts from the default settings.
+export XDG_DATA_HOME="$(mktemp -d)"
 set +e
 xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
   tests/bin/Debug/net48/VIC20PrgGen.Tests.dll -noshadow -parallel none | tee /tmp/vic20prggen-tests.log
