@@ -222,6 +222,7 @@ Public Class CVIC20Prg
                             Else
                                 oFS = New System.IO.FileStream(My.Settings.cfgD64TempFile, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                                 oBR = New IO.BinaryReader(oFS)
+                                nFileSize = GetFileSize(My.Settings.cfgD64TempFile)
                                 nChar = oBR.ReadByte
                                 nChar = nChar Or (oBR.ReadByte * 256)
                             End If
@@ -252,7 +253,7 @@ Public Class CVIC20Prg
                 Dim m_byBuffer(&HFFFF) As Byte
 
                 'load the entire  file locally as we do not know how long this line is!
-                oFS = New IO.FileStream(FileName, IO.FileMode.Open, IO.FileAccess.Read)
+                oFS = New IO.FileStream(If(m_nProgType = 3, My.Settings.cfgD64TempFile, FileName), IO.FileMode.Open, IO.FileAccess.Read)
                 oBR = New IO.BinaryReader(oFS)
                 ' ReadBytes replaces the 64K array with one sized to the file, at most 65536
                 ' bytes.
@@ -613,10 +614,10 @@ NextChar:
                     .m_byRAM(nMemoryPos + 1) = &H12
             End Select
 
-            ' Copies the same m_lMemPointer + 2 bytes as SaveBinary, starting two bytes after
-            ' nMemoryPos.
+            ' Copies the same m_lMemPointer + 2 bytes as SaveBinary, starting at nMemoryPos so
+            ' that the first line's link sits at the load address.
             For i = 0 To m_lMemPointer + 1
-                .m_byRAM(nMemoryPos + i + 2) = m_byMemory(i)
+                .m_byRAM(nMemoryPos + i) = m_byMemory(i)
             Next
 
         End With
