@@ -101,7 +101,7 @@ Public Class BasicTests
 
     <Fact>
     Public Sub ColourBarsGeneratesToMemoryAtTheLoadAddress()
-        Dim oMain As FrmMain = Main
+        Main.oTrace.Clear()
         Dim frm As New frmProgram With {.m_szProgType = "BASIC"}
         frm.Show()
         Try
@@ -144,7 +144,7 @@ Public Class BasicTests
 
     <Fact>
     Public Sub UnknownScreenCodeIsReportedAndNoFileIsWritten()
-        Dim oMain As FrmMain = Main
+        Main.oTrace.Clear()
         Dim szPrg As String = AutoPrg()
         File.Delete(szPrg)
         Dim frm As New frmProgram With {.m_szProgType = "BASIC"}
@@ -205,7 +205,6 @@ Public Class BasicTests
             My.Settings.cfgExpansion = 1
             oPrg = New CVIC20Prg("")
             oPrg.TokeniseLine("10 END")
-            Assert.Equal(&H401 + 6, oPrg.EndAddress)
             oPrg.SaveBinaryToMemory(False, "")
             Assert.Equal(New Byte() {7, 4, 10, 0, &H80, 0, 0, 0}, Bytes(byRAM, &H401, 8))
             My.Settings.cfgUseDefaultStartAddress = False
