@@ -53,7 +53,7 @@ Public Class cAssembler
     ''' The address of a "*=" line, gnErrInvalidStartAddress for any other line.
     ''' </summary>
     Public Function GetStartAddress(ByVal szLine As String) As Integer
-        Dim szWork As String = Replace(Replace(StripComment(szLine), " ", ""), vbTab, "")
+        Dim szWork As String = NoSpace(StripComment(szLine))
         Dim nValue As Integer
 
         If Not szWork.StartsWith("*=") Then Return gnErrInvalidStartAddress
@@ -211,7 +211,7 @@ Public Class cAssembler
         If Not bActive Then Return gnErrNoError
 
         ' Origin: *=address starts a new section
-        szWork = Replace(Replace(szRest, " ", ""), vbTab, "")
+        szWork = NoSpace(szRest)
         If szWork.StartsWith("*=") Then
             If Eval(szWork.Substring(2), nValue) <> gnErrNoError Or Not m_bResolved Or nValue < 0 Or nValue > 65535 Then
                 Return Fail(gnErrInvalidStartAddress, "Invalid start address")
@@ -267,7 +267,7 @@ Public Class cAssembler
             Case "byte", "word", "fltp", "text", gszDIncBin
                 Return Directive(szOp, szWork)
             Case Else
-                Return Instruction(szOp, Replace(Replace(szWork, " ", ""), vbTab, "").ToUpper, nLine)
+                Return Instruction(szOp, NoSpace(szWork), nLine)
         End Select
     End Function
 
@@ -276,23 +276,24 @@ Public Class cAssembler
         Dim oInst As cInstruction = Nothing
         Dim nValue As Integer
         Dim nErr As Integer
+        Dim szUp As String = szArg.ToUpper
 
         If FindInst(szOp, -1) Is Nothing Then Return Fail(gnErrInvalidInstruction, "Unknown instruction " & szOp)
 
-        If szArg = "" Or szArg = "A" Then
+        If szUp = "" Or szUp = "A" Then
             nMode = If(FindInst(szOp, eADDR_MODE.AM_ACCUMULATOR) Is Nothing, eADDR_MODE.AM_IMPLIED, eADDR_MODE.AM_ACCUMULATOR)
             szArg = ""
-        ElseIf szArg.StartsWith("#") Then
+        ElseIf szUp.StartsWith("#") Then
             nMode = eADDR_MODE.AM_IMMEDIATE : szArg = szArg.Substring(1)
-        ElseIf szArg.StartsWith("(") And szArg.EndsWith(",X)") Then
+        ElseIf szUp.StartsWith("(") And szUp.EndsWith(",X)") Then
             nMode = eADDR_MODE.AM_PRE_IND_X : szArg = Mid(szArg, 2, szArg.Length - 4)
-        ElseIf szArg.StartsWith("(") And szArg.EndsWith("),Y") Then
+        ElseIf szUp.StartsWith("(") And szUp.EndsWith("),Y") Then
             nMode = eADDR_MODE.AM_POST_IND_Y : szArg = Mid(szArg, 2, szArg.Length - 4)
-        ElseIf szArg.StartsWith("(") And szArg.EndsWith(")") Then
+        ElseIf szUp.StartsWith("(") And szUp.EndsWith(")") Then
             nMode = eADDR_MODE.AM_INDIRECT : szArg = Mid(szArg, 2, szArg.Length - 2)
-        ElseIf szArg.EndsWith(",X") Then
+        ElseIf szUp.EndsWith(",X") Then
             nMode = eADDR_MODE.AM_ABSOLUTE_X : szArg = Left(szArg, szArg.Length - 2)
-        ElseIf szArg.EndsWith(",Y") Then
+        ElseIf szUp.EndsWith(",Y") Then
             nMode = eADDR_MODE.AM_ABSOLUTE_Y : szArg = Left(szArg, szArg.Length - 2)
         ElseIf FindInst(szOp, eADDR_MODE.AM_RELATIVE) IsNot Nothing Then
             nMode = eADDR_MODE.AM_RELATIVE
@@ -431,7 +432,7 @@ Public Class cAssembler
         Dim i As Integer
         Dim nErr As Integer
 
-        szExpr = Replace(Replace(szExpr, " ", ""), vbTab, "")
+        szExpr = NoSpace(szExpr)
         m_bResolved = True
         nValue = 0
         If szExpr = "" Then Return Fail(gnErrInvalidExpression, "Missing value")
@@ -552,6 +553,10 @@ Public Class cAssembler
             End If
         Next
         Return szLine
+    End Function
+
+    Private Function NoSpace(ByVal szText As String) As String
+        Return szText.Replace(" ", "").Replace(vbTab, "")
     End Function
 
     Private Function NextToken(ByRef szRest As String) As String
