@@ -17,7 +17,6 @@ Public Class cAssembler
     Private m_cIf As Stack(Of Boolean)          ' ifdef nesting, True while the block is assembled
     Private m_oPrg As cPrg
     Private m_oProc As CProcedure
-    Private m_nPC As Integer
     Private m_nPass As Integer
     Private m_nLineBytes As Integer
     Private m_bResolved As Boolean              ' False when the last expression used a name not yet known
@@ -80,7 +79,6 @@ Public Class cAssembler
         Dim oLibrary As New cLibrary
         Dim oLinker As New cLinker
         Dim oProc As CProcedure
-        Dim byBin() As Byte
 
         nErr = AssembleSource("")
         If nErr = gnErrNoError Then
@@ -104,9 +102,7 @@ Public Class cAssembler
             Next
             oLibrary.Save()
             oLinker.Link(m_cPrgs)
-            ReDim byBin(oLinker.m_nSize - 1)
-            Array.Copy(oLinker.m_byBuffer, byBin, oLinker.m_nSize)
-            File.WriteAllBytes(My.Settings.cfgLibPath & "\" & m_szLibName & ".bin", byBin)
+            File.WriteAllBytes(My.Settings.cfgLibPath & "\" & m_szLibName & ".bin", oLinker.m_byBuffer.Take(oLinker.m_nSize).ToArray())
             FrmMain.oTrace.Trace("Library " & m_szLibName & " written to " & My.Settings.cfgLibPath)
         End If
         Return EndReport(nErr)
@@ -143,7 +139,6 @@ Public Class cAssembler
             m_cIf = New Stack(Of Boolean)
             m_oPrg = Nothing
             m_oProc = Nothing
-            m_nPC = 0
             m_szLibName = ""
             m_szListing = ""
             For i = 0 To szLines.GetUpperBound(0)
@@ -218,7 +213,6 @@ Public Class cAssembler
             End If
             m_oPrg = New cPrg(nValue)
             m_cPrgs.Add(m_oPrg)
-            m_nPC = nValue
             Return gnErrNoError
         End If
 
@@ -242,7 +236,7 @@ Public Class cAssembler
             szLabel = NextToken(szWork)
             If Not IsName(szLabel) Then Return Fail(gnErrInvalidVarLabel, "Invalid label " & szLabel)
             If Not Define(szLabel) Then Return gnErrInvalidVarLabel
-            If m_nPass = gnAssemblyPassOne Then m_cLabels.Add(New cLabel(szLabel, m_nPC), szLabel)
+            If m_nPass = gnAssemblyPassOne Then m_cLabels.Add(New cLabel(szLabel, PC), szLabel)
         End If
         szOp = NextToken(szWork)
 
@@ -319,7 +313,7 @@ Public Class cAssembler
 
         Emit(oInst.GetOpCode)
         If nMode = eADDR_MODE.AM_RELATIVE Then
-            nValue -= m_nPC + 1
+            nValue -= PC + 1
             If m_bResolved And (nValue < -128 Or nValue > 127) Then Return Fail(gnErrInvalidBranch, "Branch out of range (" & nValue & " bytes)")
         ElseIf m_bResolved And (nValue < 0 Or nValue >= 256 ^ (oInst.GetNumBytes - 1)) Then
             Return Fail(gnErrInvalidOperand, "Operand out of range")
@@ -349,7 +343,7 @@ Public Class cAssembler
                 szArg = Mid(szArg, 2, szArg.Length - 2)
                 If szOp = gszDIncBin Then
                     If Not File.Exists(szArg) Then Return Fail(gnIncBinFileNotFound, "File not found: " & szArg)
-                    If m_nPC + GetFileSize(szArg) > 65536 Then Return Fail(gnIncBinFileTooLarge, "File too large: " & szArg)
+                    If PC + GetFileSize(szArg) > 65536 Then Return Fail(gnIncBinFileTooLarge, "File too large: " & szArg)
                     For Each b As Byte In File.ReadAllBytes(szArg)
                         Emit(b)
                     Next
@@ -401,7 +395,7 @@ Public Class cAssembler
         If m_oPrg Is Nothing Then Return Fail(gnErrNoStartAddress, "No start address (*=) before the code")
         m_oProc = New CProcedure
         m_oProc.szProcName = szName
-        m_oProc.nAddress = m_nPC
+        m_oProc.nAddress = PC
         If nOpen = 0 Then Return gnErrNoError
         If Not szArg.EndsWith(")") Then Return Fail(gnErrInvalidProcArgs, "Invalid procedure arguments")
         szArg = Mid(szArg, nOpen + 1, szArg.Length - nOpen - 1)
@@ -525,9 +519,18 @@ Public Class cAssembler
         Return nErr
     End Function
 
+    ''' <summary>
+    ''' The address of the next byte; 0 before the first *=.
+    ''' </summary>
+    Private ReadOnly Property PC As Integer
+        Get
+            If m_oPrg Is Nothing Then Return 0
+            Return m_oPrg.m_nStartAddress + m_oPrg.m_nSize
+        End Get
+    End Property
+
     Private Sub Emit(ByVal nByte As Integer)
         m_oPrg.AddByte(CByte(nByte And &HFF))
-        m_nPC += 1
         m_nLineBytes += 1
     End Sub
 
@@ -537,7 +540,7 @@ Public Class cAssembler
         For i = m_oPrg.m_nSize - m_nLineBytes To m_oPrg.m_nSize - 1
             szBytes &= m_oPrg.m_byBuffer(i).ToString("X2") & " "
         Next
-        m_szListing &= (m_nPC - m_nLineBytes).ToString("X4") & "   " & szBytes.PadRight(10) & szLine.Trim() & vbCrLf
+        m_szListing &= (PC - m_nLineBytes).ToString("X4") & "   " & szBytes.PadRight(10) & szLine.Trim() & vbCrLf
     End Sub
 
     Private Function StripComment(ByVal szLine As String) As String

@@ -179,15 +179,17 @@ Public Class AssemblerTests
 
     <Fact>
     Public Sub LabelsEquatesNumbersAndDirectives()
+        Dim szBin As String = Path.Combine(Path.GetTempPath(), "asmtest.bin")
+        File.WriteAllBytes(szBin, {&HDE, &HAD})
         Assert.Equal(0, Asm("ptr = $FB" & vbCrLf & "*=$3000" & vbCrLf &
             " LDA ptr" & vbCrLf & " STA fwd" & vbCrLf & " LDA zpl" & vbCrLf &
             " LDA #%1010" & vbCrLf & " LDA #@17" & vbCrLf & " LDA #010" & vbCrLf & " LDA #ptr+1-2" & vbCrLf &
             "fwd byte 1,$FF ; comment" & vbCrLf & " word $1234, fwd" & vbCrLf & " text 'AB@;'" & vbCrLf & " fltp 1, 10" & vbCrLf &
             " ifdef ptr" & vbCrLf & " byte 7" & vbCrLf & " else" & vbCrLf & " byte 8" & vbCrLf & " endif" & vbCrLf &
-            " ifdef zpl" & vbCrLf & " byte 9" & vbCrLf & " endif" & vbCrLf & "zpl = 2", "PRGMEM"))
+            " ifdef zpl" & vbCrLf & " byte 9" & vbCrLf & " endif" & vbCrLf & " incbin '" & szBin & "'" & vbCrLf & "zpl = 2", "PRGMEM"))
         Assert.Equal(New Byte() {&HA5, &HFB, &H8D, &H10, &H30, &HAD, 2, 0, &HA9, &HA, &HA9, &HF, &HA9, &HA, &HA9, &HFA,
-            1, &HFF, &H34, &H12, &H10, &H30, 1, 2, 0, &H3B, &H81, 0, 0, 0, 0, &H84, &H20, 0, 0, 0, 7},
-            Ram(&H3000, 37))
+            1, &HFF, &H34, &H12, &H10, &H30, 1, 2, 0, &H3B, &H81, 0, 0, 0, 0, &H84, &H20, 0, 0, 0, 7, &HDE, &HAD},
+            Ram(&H3000, 39))
     End Sub
 
     <Fact>
