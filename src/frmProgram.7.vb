@@ -590,30 +590,14 @@ Partial Public Class frmProgram
     End Function
 
     Private Sub UpdateLine(ByVal nOldLineLen As Integer, ByVal szNewLine As String)
-        Dim wParam As Long
-        Dim nLoop As Integer
-
-        ' SendMessage is synchronous, so the KeyPress events raised by these synthetic characters
-        ' all arrive while m_bIgnore is set. That includes the final carriage return, and none of
-        ' them are reformatted again.
+        ' m_bIgnore is set while the line is retyped, so nothing raised meanwhile is reformatted
+        ' again.
         m_bIgnore = True
-        wParam = 0 ' BS WM_CHAR 258 
-        For nLoop = 1 To nOldLineLen
-            ' 258 is WM_CHAR. One backspace per character of the old line erases it. This only
-            ' works because AnalyseLine calls here only when the caret sits at the end of that
-            ' line.
-            SendMessageA(txtProgram.Handle(), 258, 8, wParam)
-        Next
-
-        For nLoop = 0 To szNewLine.Length - 1
-            SendMessageA(txtProgram.Handle(), 258, Asc(szNewLine.Chars(nLoop)), wParam)
-        Next
-        ' cr
-        SendMessageA(txtProgram.Handle(), 258, 13, wParam)
-        ' The tab after the new line pre-indents the next instruction.
-        If m_bAddTab Then
-            SendMessageA(txtProgram.Handle(), 258, 9, wParam)
-        End If
+        ' The old line is selected and replaced. This only works because AnalyseLine calls here
+        ' only when the caret sits at the end of that line.
+        txtProgram.Select(txtProgram.SelectionStart - nOldLineLen, nOldLineLen)
+        ' The new line, the carriage return, and the tab that pre-indents the next instruction.
+        txtProgram.SelectedText = szNewLine & vbCrLf & If(m_bAddTab, vbTab, "")
         txtProgram.Focus()
         m_bIgnore = False
     End Sub
