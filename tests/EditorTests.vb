@@ -4,12 +4,18 @@
 ''' </summary>
 Public Class EditorTests
 
-    Friend Shared Function OpenEditor(ByVal szType As String) As frmProgram
+    ''' <summary>
+    ''' Opens an editor window as FrmMain does. Every Activated reloads the saved settings
+    ''' (BuildUserToolsMenu), so oSettings is applied again after each.
+    ''' </summary>
+    Friend Shared Function OpenEditor(ByVal szType As String, Optional ByVal oSettings As Action = Nothing) As frmProgram
         Dim f As New frmProgram
         My.Forms.FrmMain.Show()
         f.MdiParent = My.Forms.FrmMain
         f.m_szProgType = szType
+        If oSettings IsNot Nothing Then AddHandler f.Activated, Sub() oSettings()
         f.Show()
+        oSettings?.Invoke()
         Return f
     End Function
 
@@ -44,8 +50,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub AutoIndentRetypesAnAssemblerLineOnEnter()
-        Dim f As frmProgram = OpenEditor("ASSY")
-        My.Settings.cfgAutoIndent = True
+        Dim f As frmProgram = OpenEditor("ASSY", Sub() My.Settings.cfgAutoIndent = True)
         Try
             f.txtProgram.Text = "start   lda  #1"
             f.txtProgram.SelectionStart = f.txtProgram.TextLength
@@ -53,8 +58,8 @@ Public Class EditorTests
             Assert.Equal("start" & vbTab & "lda" & vbTab & "#1" & vbCrLf & vbTab, f.txtProgram.Text)
             Assert.Equal(f.txtProgram.TextLength, f.txtProgram.SelectionStart)
         Finally
-            My.Settings.cfgAutoIndent = False
             f.Dispose()
+            My.Settings.Reload()
         End Try
     End Sub
 

@@ -96,7 +96,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("/tmp")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("/tmp/")>  _
         Public Property cfgTempDir() As String
             Get
                 Return CType(Me("cfgTempDir"),String)
