@@ -57,7 +57,8 @@ Public Class EmulatorTests
                 End Try
             Next
         End If
-        My.Settings.Reload()
+        ' Writing the .prg saves the settings (SaveLastDirectory), so the saved ones are reset too.
+        My.Settings.Reset()
         Directory.Delete(m_szDir, True)
     End Sub
 
