@@ -18,12 +18,19 @@ Public Class EditorTests
             RemoveHandler My.Forms.dlgConfirmFileType.Shown, onShown
         End If
         f.MdiParent = My.Forms.FrmMain
+        ' Counted as FrmMain counts its windows; closing one takes it off (frmProgram_FormClosed).
+        My.Forms.FrmMain.m_nChildWins += 1
         f.m_szProgType = szType
         If oSettings IsNot Nothing Then AddHandler f.Activated, Sub() oSettings()
         f.Show()
         oSettings?.Invoke()
         Return f
     End Function
+
+    Friend Shared Sub CloseEditor(ByVal f As frmProgram)
+        f.m_bEdited = False
+        f.Close()
+    End Sub
 
     <Fact>
     Public Sub WindowsSwitchAndSelectionsCommentAndUncomment()
@@ -48,9 +55,9 @@ Public Class EditorTests
             fBasic.ToolStripMenuItemUnCommentSel.PerformClick()
             Assert.Equal("10 PRINT X" & vbCrLf & "20 END" & vbCrLf & vbCrLf, fBasic.txtProgram.Text)
         Finally
-            fAssy.Dispose()
-            fLib.Dispose()
-            fBasic.Dispose()
+            CloseEditor(fAssy)
+            CloseEditor(fLib)
+            CloseEditor(fBasic)
         End Try
     End Sub
 
@@ -64,7 +71,7 @@ Public Class EditorTests
             Assert.Equal("start" & vbTab & "lda" & vbTab & "#1" & vbCrLf & vbTab, f.txtProgram.Text)
             Assert.Equal(f.txtProgram.TextLength, f.txtProgram.SelectionStart)
         Finally
-            f.Dispose()
+            CloseEditor(f)
             My.Settings.Reload()
         End Try
     End Sub

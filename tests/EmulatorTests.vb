@@ -78,7 +78,7 @@ Public Class EmulatorTests
             Assert.Contains(" args [-memory] [16k] [" & szPrg & "] prg " & szPrg & " load $1201 ", Launched(2))
             Assert.True(Process.GetProcessById(Pid(szFirst)).WaitForExit(5000))
         Finally
-            f.Dispose()
+            EditorTests.CloseEditor(f)
         End Try
     End Sub
 
@@ -92,7 +92,7 @@ Public Class EmulatorTests
             ' Hello World: *=$1400, 17 bytes of code, "HELLO WORLD!" and a 0.
             Assert.EndsWith(" args [-memory] [8k] [" & szPrg & "] prg " & szPrg & " load $1400 length 30", Launched(1))
         Finally
-            f.Dispose()
+            EditorTests.CloseEditor(f)
         End Try
     End Sub
 
