@@ -96,4 +96,21 @@ Public Class EmulatorTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub UserToolAddedInOptionsRunsWithItsParameters()
+        Dim f As frmProgram = Open("BASIC")
+        Try
+            ' As Options saves them; the menu is built from the saved settings
+            My.Settings.cfgTools.Add("Stand-in")
+            My.Settings.cfgExes.Add(My.Settings.cfgEmuPath)
+            My.Settings.cfgParams.Add("one two")
+            My.Settings.Save()
+            f.frmProgram_Activated(f, EventArgs.Empty)
+            f.ToolStripMenuItemUserTools.DropDownItems(0).PerformClick()
+            Assert.EndsWith(" args [one] [two]", Launched(1))
+        Finally
+            EditorTests.CloseEditor(f)
+        End Try
+    End Sub
+
 End Class
