@@ -5,8 +5,8 @@
 Public Class EditorTests
 
     ''' <summary>
-    ''' Opens an editor window in FrmMain as the program does. Every Activated reloads the saved settings
-    ''' (BuildUserToolsMenu), so oSettings is applied again after each.
+    ''' Opens an editor window in FrmMain as the program does. Every Activated reloads the saved
+    ''' settings (BuildUserToolsMenu), so oSettings is applied again after each.
     ''' </summary>
     Friend Shared Function OpenEditor(ByVal szType As String, Optional ByVal oSettings As Action = Nothing) As frmProgram
         Dim f As New frmProgram
