@@ -1,0 +1,79 @@
+''' <summary>
+''' The editor's user32 calls (the stand-in under Mono): tab stops when an assembler or library
+''' window is activated, Comment/Uncomment Selection, and auto-indent retyping an assembler line.
+''' </summary>
+Public Class EditorTests
+
+    ''' <summary>
+    ''' Opens an editor window in FrmMain as the program does. Every Activated reloads the saved
+    ''' settings (BuildUserToolsMenu), so oSettings is applied again after each.
+    ''' </summary>
+    Friend Shared Function OpenEditor(ByVal szType As String, Optional ByVal oSettings As Action = Nothing) As frmProgram
+        Dim f As New frmProgram
+        If Not My.Forms.FrmMain.Visible Then
+            ' FrmMain's Load opens the test host's first argument (this dll) and may ask its type.
+            Dim onShown As EventHandler = Sub() My.Forms.dlgConfirmFileType.Cancel_Button.PerformClick()
+            AddHandler My.Forms.dlgConfirmFileType.Shown, onShown
+            My.Forms.FrmMain.Show()
+            RemoveHandler My.Forms.dlgConfirmFileType.Shown, onShown
+        End If
+        f.MdiParent = My.Forms.FrmMain
+        ' Counted as FrmMain counts its windows; closing one takes it off (frmProgram_FormClosed).
+        My.Forms.FrmMain.m_nChildWins += 1
+        f.m_szProgType = szType
+        If oSettings IsNot Nothing Then AddHandler f.Activated, Sub() oSettings()
+        f.Show()
+        oSettings?.Invoke()
+        Return f
+    End Function
+
+    Friend Shared Sub CloseEditor(ByVal f As frmProgram)
+        f.m_bEdited = False
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub WindowsSwitchAndSelectionsCommentAndUncomment()
+        Dim fAssy As frmProgram = OpenEditor("ASSY")
+        Dim fLib As frmProgram = OpenEditor("LIB")
+        Dim fBasic As frmProgram = OpenEditor("BASIC")
+        Try
+            fAssy.frmProgram_Activated(fAssy, EventArgs.Empty)
+            fLib.frmProgram_Activated(fLib, EventArgs.Empty)
+
+            fAssy.txtProgram.Text = "start LDX #0" & vbCrLf & "  INX"
+            fAssy.txtProgram.SelectAll()
+            fAssy.ToolStripMenuItemCommentSel.PerformClick()
+            Assert.Equal(";start LDX #0" & vbCrLf & ";  INX" & vbCrLf, fAssy.txtProgram.Text)
+            fAssy.ToolStripMenuItemUnCommentSel.PerformClick()
+            Assert.Equal("start LDX #0" & vbCrLf & "  INX" & vbCrLf & vbCrLf, fAssy.txtProgram.Text)
+
+            fBasic.txtProgram.Text = "10 PRINT X" & vbCrLf & "20 END"
+            fBasic.txtProgram.SelectAll()
+            fBasic.ToolStripMenuItemCommentSel.PerformClick()
+            Assert.Equal("!-10 PRINT X" & vbCrLf & "!-20 END" & vbCrLf, fBasic.txtProgram.Text)
+            fBasic.ToolStripMenuItemUnCommentSel.PerformClick()
+            Assert.Equal("10 PRINT X" & vbCrLf & "20 END" & vbCrLf & vbCrLf, fBasic.txtProgram.Text)
+        Finally
+            CloseEditor(fAssy)
+            CloseEditor(fLib)
+            CloseEditor(fBasic)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AutoIndentRetypesAnAssemblerLineOnEnter()
+        Dim f As frmProgram = OpenEditor("ASSY", Sub() My.Settings.cfgAutoIndent = True)
+        Try
+            f.txtProgram.Text = "start   lda  #1"
+            f.txtProgram.SelectionStart = f.txtProgram.TextLength
+            GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txtProgram, {New KeyPressEventArgs(Chr(13))})
+            Assert.Equal("start" & vbTab & "lda" & vbTab & "#1" & vbCrLf & vbTab, f.txtProgram.Text)
+            Assert.Equal(f.txtProgram.TextLength, f.txtProgram.SelectionStart)
+        Finally
+            CloseEditor(f)
+            My.Settings.Reload()
+        End Try
+    End Sub
+
+End Class
