@@ -259,6 +259,8 @@ Partial Public Class frmProgram
             m_nLastFindPos = nPos
             m_szLastFind = szFind
             txtProgram.ScrollToCaret()
+        Else
+            FrmMain.oTrace.Trace("""" & szFind & """ not found")
         End If
     End Sub
     Private Sub ToolStripMenuItemFindNext_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemFindNext.Click
@@ -269,16 +271,17 @@ Partial Public Class frmProgram
         ' index, or to -1 when nothing is found.
         Dim nPos As Integer = InStr(m_nLastFindPos + 2, txtProgram.Text, m_szLastFind, CompareMethod.Text) - 1
         Dim nLen As Integer = Len(m_szLastFind)
-        If (nPos > 0) Then
+        If (nPos >= 0) Then
             With txtProgram
                 .SelectionStart = nPos
                 .SelectionLength = nLen
             End With
             m_nLastFindPos = nPos
             txtProgram.ScrollToCaret()
-        ElseIf (m_nLastFindPos > 0) Then
-            m_nLastFindPos = 1
-            Trace.WriteLine("FINISHED")
+        Else
+            ' -1 makes the next Find Next start again from the top.
+            m_nLastFindPos = -1
+            FrmMain.oTrace.Trace("No more """ & m_szLastFind & """ found")
         End If
     End Sub
 
