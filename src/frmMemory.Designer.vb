@@ -22,35 +22,30 @@ Partial Class frmMemory
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.txtMemory = New System.Windows.Forms.TextBox
+        Me.lstMemory = New System.Windows.Forms.ListBox
         Me.SuspendLayout()
         '
-        'txtMemory
+        'lstMemory
         '
-        Me.txtMemory.BackColor = System.Drawing.SystemColors.Window
-        Me.txtMemory.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.txtMemory.Font = New System.Drawing.Font("Lucida Console", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.txtMemory.Location = New System.Drawing.Point(0, 0)
-        Me.txtMemory.MaxLength = 0
-        Me.txtMemory.Multiline = True
-        Me.txtMemory.Name = "txtMemory"
-        Me.txtMemory.ReadOnly = True
-        Me.txtMemory.ScrollBars = System.Windows.Forms.ScrollBars.Both
-        Me.txtMemory.Size = New System.Drawing.Size(560, 400)
-        Me.txtMemory.TabIndex = 0
-        Me.txtMemory.WordWrap = False
+        Me.lstMemory.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.lstMemory.Font = New System.Drawing.Font("Lucida Console", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lstMemory.IntegralHeight = False
+        Me.lstMemory.Location = New System.Drawing.Point(0, 0)
+        Me.lstMemory.Name = "lstMemory"
+        Me.lstMemory.Size = New System.Drawing.Size(560, 400)
+        Me.lstMemory.TabIndex = 0
         '
         'frmMemory
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(560, 400)
-        Me.Controls.Add(Me.txtMemory)
+        Me.Controls.Add(Me.lstMemory)
         Me.Name = "frmMemory"
         Me.Text = "Memory"
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents txtMemory As System.Windows.Forms.TextBox
+    Friend WithEvents lstMemory As System.Windows.Forms.ListBox
 End Class

@@ -5,8 +5,8 @@ Public Class frmMemory
         InitializeComponent()
 
         ' The font and colour from settings replace those set in the designer.
-        txtMemory.Font = My.Settings.cfgMemFontName
-        txtMemory.ForeColor = My.Settings.cfgMemFontColour
+        lstMemory.Font = My.Settings.cfgMemFontName
+        lstMemory.ForeColor = My.Settings.cfgMemFontColour
     End Sub
 
     ''' <summary>
@@ -15,32 +15,36 @@ Public Class frmMemory
     ''' </summary>
     Public Sub DisplayMemory()
         Dim byRAM() As Byte = FrmMain.m_oMemory.m_byRAM
-        Dim sbDump As New System.Text.StringBuilder(4096 * 74)
-        Dim nAddress, nCount As Integer
-        Dim nCaret As Integer = txtMemory.SelectionStart
+        Dim szRows(byRAM.Length \ 16 - 1) As String
+        Dim sbRow As New System.Text.StringBuilder(80)
+        Dim nRow, nCount As Integer
+        ' A list box rather than a text box: Mono takes seconds to lay out 4096 lines of text.
+        Dim nTopRow As Integer = lstMemory.TopIndex
 
-        For nAddress = 0 To byRAM.Length - 1 Step 16
-            sbDump.Append(nAddress.ToString("X4")).Append(" ")
+        For nRow = 0 To szRows.Length - 1
+            sbRow.Length = 0
+            sbRow.Append((nRow * 16).ToString("X4")).Append(" ")
             For nCount = 0 To 15
-                sbDump.Append(" ").Append(byRAM(nAddress + nCount).ToString("X2"))
+                sbRow.Append(" ").Append(byRAM(nRow * 16 + nCount).ToString("X2"))
             Next
-            sbDump.Append("  ")
+            sbRow.Append("  ")
             ' Only printable ASCII is shown as itself; every other byte shows as a dot.
             For nCount = 0 To 15
-                If byRAM(nAddress + nCount) >= 32 And byRAM(nAddress + nCount) < 127 Then
-                    sbDump.Append(ChrW(byRAM(nAddress + nCount)))
+                If byRAM(nRow * 16 + nCount) >= 32 And byRAM(nRow * 16 + nCount) < 127 Then
+                    sbRow.Append(ChrW(byRAM(nRow * 16 + nCount)))
                 Else
-                    sbDump.Append(".")
+                    sbRow.Append(".")
                 End If
             Next
-            sbDump.Append(vbCrLf)
+            szRows(nRow) = sbRow.ToString()
         Next
 
-        ' Setting the text scrolls to the top, so the caret is put back to keep the view on the
-        ' same rows.
-        txtMemory.Text = sbDump.ToString()
-        txtMemory.SelectionStart = nCaret
-        txtMemory.ScrollToCaret()
+        ' The view stays on the same rows when the display is refreshed.
+        lstMemory.BeginUpdate()
+        lstMemory.Items.Clear()
+        lstMemory.Items.AddRange(szRows)
+        lstMemory.TopIndex = nTopRow
+        lstMemory.EndUpdate()
         FrmMain.m_oMemory.Updated = False
     End Sub
 
