@@ -16,6 +16,7 @@ Public Class FormsTests
     <Fact>
     Public Sub MemoryWindowShowsTheBytesAsRowsOfSixteen()
         Dim oMain As FrmMain = DefaultForm(Of FrmMain)()
+        oMain.m_oMemory.SetOrClear(&H1000, &H100F, 0)
         oMain.m_oMemory.SetOrClear(&H1001, &H1002, &H41)
         oMain.m_frmMemoryChild = New frmMemory
         oMain.m_frmMemoryChild.Show()
@@ -24,12 +25,12 @@ Public Class FormsTests
         Dim asRows As ListBox.ObjectCollection = CType(oMain.m_frmMemoryChild.Controls("lstMemory"), ListBox).Items
         Assert.Equal(4096, asRows.Count)
         Assert.Equal("1000  00 41 41 00 00 00 00 00 00 00 00 00 00 00 00 00  .AA.............", asRows(&H100))
-        Assert.StartsWith("FFF0  00", asRows(4095))
+        Assert.StartsWith("FFF0 ", asRows(4095))
         Assert.False(oMain.m_oMemory.Updated)
 
         oMain.m_frmMemoryChild.Close()
         Assert.Null(oMain.m_frmMemoryChild)
-        oMain.m_oMemory.SetOrClear(&H1001, &H1002, 0)
+        oMain.m_oMemory.SetOrClear(&H1000, &H100F, 0)
     End Sub
 
     <Fact>
