@@ -27,6 +27,7 @@ Partial Class frmMemory
         '
         'lstMemory
         '
+        Me.lstMemory.BackColor = System.Drawing.SystemColors.Window
         Me.lstMemory.Dock = System.Windows.Forms.DockStyle.Fill
         Me.lstMemory.Font = New System.Drawing.Font("Lucida Console", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lstMemory.IntegralHeight = False
