@@ -8,7 +8,7 @@ export MONO_IOMAP=all
 export XDG_DATA_HOME="$(mktemp -d)"
 set +e
 xvfb-run -a mono "$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-  tests/bin/Debug/net48/VIC20PrgGen.Tests.dll -noshadow -parallel none | tee /tmp/vic20prggen-tests.log
+  tests/bin/Debug/net48/VIC20PrgGen.Tests.dll -noshadow -noappdomain -parallel none | tee /tmp/vic20prggen-tests.log
 rc=${PIPESTATUS[0]}
 set -e
 sed -n 's/.*Total: \([0-9]*\), Errors: \([0-9]*\), Failed: \([0-9]*\), Skipped: \([0-9]*\).*/\1 \2 \3 \4/p' /tmp/vic20prggen-tests.log |

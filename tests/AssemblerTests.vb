@@ -3,17 +3,25 @@
 ''' they need no dialog, and through cAssembler as those menus call it.
 ''' </summary>
 Public Class AssemblerTests
+    Implements IDisposable
+
 
     Private Shared ReadOnly HelloBytes As Byte() = {&HA2, 0, &HBD, &H11, &H14, &HC9, 0, &HF0, 7, &H9D, 0, &H1E, &HE8, &H4C, 2, &H14, &H60,
         8, 5, &HC, &HC, &HF, &H20, &H17, &HF, &H12, &HC, 4, &H21, 0}
 
-    ' The window that asks: no MDI child is active in the tests, so the assembler takes the default instance.
-    Private Shared ReadOnly Property Editor As frmProgram
+    ' The window that asks, opened as File > New Assembler Program opens one.
+    Private m_oEditor As frmProgram
+
+    Private ReadOnly Property Editor As frmProgram
         Get
-            If My.Forms.FrmMain.oTrace Is Nothing Then My.Forms.FrmMain.oTrace = New CVIC20Trace
-            Return My.Forms.frmProgram
+            If m_oEditor Is Nothing Then m_oEditor = OpenEditor("ASSY")
+            Return m_oEditor
         End Get
     End Property
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If m_oEditor IsNot Nothing Then CloseEditor(m_oEditor)
+    End Sub
 
     Private Shared ReadOnly Property AutoPrg As String
         Get
@@ -21,12 +29,12 @@ Public Class AssemblerTests
         End Get
     End Property
 
-    Private Shared Sub LoadHelloWorld()
+    Private Sub LoadHelloWorld()
         Editor.txtProgram.Text = ""
         Assert.True(New CTestProgs(Editor.txtProgram).SelectTestProgram("SAMPLEHelloWorld"))
     End Sub
 
-    Private Shared Function Asm(ByVal szText As String, Optional ByVal szDest As String = "prg") As Integer
+    Private Function Asm(ByVal szText As String, Optional ByVal szDest As String = "prg") As Integer
         Editor.txtProgram.Text = szText
         Return New cAssembler().Assemble(szDest, "")
     End Function

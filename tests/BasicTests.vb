@@ -3,17 +3,9 @@
 ''' </summary>
 Public Class BasicTests
 
-    Private Shared ReadOnly Property Main As FrmMain
-        Get
-            Dim oMain As FrmMain = My.MyProject.Forms.FrmMain
-            If oMain.oTrace Is Nothing Then oMain.oTrace = New CVIC20Trace
-            Return oMain
-        End Get
-    End Property
-
     Private Shared Function Sample(ByVal szName As String) As String
         Dim txt As New TextBox With {.Multiline = True}
-        Main.oTrace.Clear()
+        Main().oTrace.Clear()
         Dim oProgs As New CTestProgs(txt)
         oProgs.SelectTestProgram(szName)
         Return txt.Text
@@ -31,12 +23,12 @@ Public Class BasicTests
     Private Shared Function GeneratePrg(ByVal szText As String) As String
         Dim szPrg As String = AutoPrg()
         Dim oPrg As New CVIC20Prg("")
-        Main.m_bPrgError = False
+        Main().m_bPrgError = False
         oPrg.m_oBasic.LoadScreenCodes()
         For Each szLine As String In szText.TrimEnd().Split({vbCrLf}, StringSplitOptions.None)
             oPrg.TokeniseLine(szLine, "")
         Next
-        Assert.False(Main.m_bPrgError, Main.txtTrace.Text)
+        Assert.False(Main().m_bPrgError, Main().txtTrace.Text)
         Assert.True(oPrg.SaveBinary(True, ""))
         Return szPrg
     End Function
@@ -101,23 +93,21 @@ Public Class BasicTests
 
     <Fact>
     Public Sub ColourBarsGeneratesToMemoryAtTheLoadAddress()
-        Main.oTrace.Clear()
-        Dim frm As New frmProgram With {.m_szProgType = "BASIC"}
-        frm.Show()
+        Main().oTrace.Clear()
+        Dim frm As frmProgram = OpenEditor("BASIC")
         Try
             frm.oTestProgs.SelectTestProgram("SAMPLEColourBars")
             frm.GeneratePrgToMemory("")
-            Dim byRAM As Byte() = Main.m_oMemory.m_byRAM
+            Dim byRAM As Byte() = Main().m_oMemory.m_byRAM
             Dim cStarts As List(Of Integer) = LineStarts(byRAM, &H1001, &H1001)
             Assert.Equal(13, cStarts.Count)
             Assert.Equal(&H1001, cStarts(0))
             ' 5 PRINT CHR$(147): REM ...
             Assert.Equal(New Byte() {5, 0, &H99, &H20, &HC7, &H28, &H31, &H34, &H37, &H29, &H3A, &H20, &H8F}, Bytes(byRAM, cStarts(1) + 2, 13))
-            Assert.Contains(">> Generation finished", Main.txtTrace.Text)
+            Assert.Contains(">> Generation finished", Main().txtTrace.Text)
         Finally
-            frm.m_bEdited = False
-            frm.Close()
-            Main.m_oMemory.Clear()
+            CloseEditor(frm)
+            Main().m_oMemory.Clear()
         End Try
     End Sub
 
@@ -144,20 +134,18 @@ Public Class BasicTests
 
     <Fact>
     Public Sub UnknownScreenCodeIsReportedAndNoFileIsWritten()
-        Main.oTrace.Clear()
+        Main().oTrace.Clear()
         Dim szPrg As String = AutoPrg()
         File.Delete(szPrg)
-        Dim frm As New frmProgram With {.m_szProgType = "BASIC"}
-        frm.Show()
+        Dim frm As frmProgram = OpenEditor("BASIC")
         Try
             frm.txtProgram.Text = "10 PRINT ""{clear}""" & vbCrLf & "20 PRINT ""{fred}"""
             Assert.Empty(WithDialogs(Sub() frm.GeneratePrgToFile("")))
-            Assert.Contains(">> ERROR : Line 20 invalid control code fred", Main.txtTrace.Text)
-            Assert.Contains(">> Generation finished with error(s)", Main.txtTrace.Text)
+            Assert.Contains(">> ERROR : Line 20 invalid control code fred", Main().txtTrace.Text)
+            Assert.Contains(">> Generation finished with error(s)", Main().txtTrace.Text)
             Assert.False(File.Exists(szPrg))
         Finally
-            frm.m_bEdited = False
-            frm.Close()
+            CloseEditor(frm)
         End Try
     End Sub
 
@@ -167,7 +155,7 @@ Public Class BasicTests
         My.Settings.cfgCstValues.Add("22")
         Try
             Dim oPrg As New CVIC20Prg("")
-            Main.m_bPrgError = False
+            Main().m_bPrgError = False
             oPrg.m_oBasic.LoadScreenCodes()
             ' keyword order: INPUT# and PRINT# before INPUT and PRINT, lower case keywords
             oPrg.TokeniseLine("10 INPUT#1,A:print#1,A")
@@ -181,8 +169,8 @@ Public Class BasicTests
             ' constants are replaced outside quotes only
             oPrg.TokeniseLine("60 X=maxx:PRINT""maxx""")
             oPrg.SaveBinaryToMemory(False, "")
-            Assert.False(Main.m_bPrgError, Main.txtTrace.Text)
-            Dim byRAM As Byte() = Main.m_oMemory.m_byRAM
+            Assert.False(Main().m_bPrgError, Main().txtTrace.Text)
+            Dim byRAM As Byte() = Main().m_oMemory.m_byRAM
             Dim cStarts As List(Of Integer) = LineStarts(byRAM, &H1001, &H1001)
             Assert.Equal(New Byte() {&H84, &H31, &H2C, &H41, &H3A, &H98, &H31, &H2C, &H41, 0}, Bytes(byRAM, cStarts(0) + 4, 10))
             Assert.Equal(New Byte() {&H99, &H22, &HD0, &HD2, &HC9, &HCE, &HD4, &H20, &HC1, &H42, &H22, 0}, Bytes(byRAM, cStarts(1) + 4, 12))
@@ -220,7 +208,7 @@ Public Class BasicTests
             My.Settings.cfgUseDefaultStartAddress = True
             My.Settings.cfgCodeBase = "$1001"
             My.Settings.Save()
-            Main.m_oMemory.Clear()
+            Main().m_oMemory.Clear()
         End Try
     End Sub
 

@@ -4,34 +4,6 @@
 ''' </summary>
 Public Class EditorTests
 
-    ''' <summary>
-    ''' Opens an editor window in FrmMain as the program does. Every Activated reloads the saved
-    ''' settings (BuildUserToolsMenu), so oSettings is applied again after each.
-    ''' </summary>
-    Friend Shared Function OpenEditor(ByVal szType As String, Optional ByVal oSettings As Action = Nothing) As frmProgram
-        Dim f As New frmProgram
-        If Not My.Forms.FrmMain.Visible Then
-            ' FrmMain's Load opens the test host's first argument (this dll) and may ask its type.
-            Dim onShown As EventHandler = Sub() My.Forms.dlgConfirmFileType.Cancel_Button.PerformClick()
-            AddHandler My.Forms.dlgConfirmFileType.Shown, onShown
-            My.Forms.FrmMain.Show()
-            RemoveHandler My.Forms.dlgConfirmFileType.Shown, onShown
-        End If
-        f.MdiParent = My.Forms.FrmMain
-        ' Counted as FrmMain counts its windows; closing one takes it off (frmProgram_FormClosed).
-        My.Forms.FrmMain.m_nChildWins += 1
-        f.m_szProgType = szType
-        If oSettings IsNot Nothing Then AddHandler f.Activated, Sub() oSettings()
-        f.Show()
-        oSettings?.Invoke()
-        Return f
-    End Function
-
-    Friend Shared Sub CloseEditor(ByVal f As frmProgram)
-        f.m_bEdited = False
-        f.Close()
-    End Sub
-
     <Fact>
     Public Sub WindowsSwitchAndSelectionsCommentAndUncomment()
         Dim fAssy As frmProgram = OpenEditor("ASSY")

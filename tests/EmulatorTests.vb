@@ -21,8 +21,8 @@ Public Class EmulatorTests
     ''' one Mono drops when it splits the arguments, and MONO_IOMAP reads as "/" in a file path.
     ''' </summary>
     Private Function Open(ByVal szType As String) As frmProgram
-        Return EditorTests.OpenEditor(szType, Sub()
-                                                  My.Settings.cfgEmuPath = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/emulator"))
+        Return OpenEditor(szType, Sub()
+                                                  My.Settings.cfgEmuPath = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(EmulatorTests).Assembly.Location), "../../../../stubs/emulator"))
                                                   My.Settings.cfgEmuParams = "%prg"
                                                   My.Settings.cfgTempDir = m_szDir & "/"
                                                   My.Settings.cfgAutoPrg = "myprg.prg"
@@ -78,7 +78,7 @@ Public Class EmulatorTests
             Assert.Contains(" args [-memory] [16k] [" & szPrg & "] prg " & szPrg & " load $1201 ", Launched(2))
             Assert.True(Process.GetProcessById(Pid(szFirst)).WaitForExit(5000))
         Finally
-            EditorTests.CloseEditor(f)
+            CloseEditor(f)
         End Try
     End Sub
 
@@ -92,7 +92,7 @@ Public Class EmulatorTests
             ' Hello World: *=$1400, 17 bytes of code, "HELLO WORLD!" and a 0.
             Assert.EndsWith(" args [-memory] [8k] [" & szPrg & "] prg " & szPrg & " load $1400 length 30", Launched(1))
         Finally
-            EditorTests.CloseEditor(f)
+            CloseEditor(f)
         End Try
     End Sub
 
@@ -109,7 +109,7 @@ Public Class EmulatorTests
             f.ToolStripMenuItemUserTools.DropDownItems(0).PerformClick()
             Assert.EndsWith(" args [one] [two]", Launched(1))
         Finally
-            EditorTests.CloseEditor(f)
+            CloseEditor(f)
         End Try
     End Sub
 

@@ -4,39 +4,6 @@
 ''' </summary>
 Public Class FrmMainTests
 
-    ' The test host's first argument (this dll) has no known extension, so Load asks for the type;
-    ' Cancel opens nothing.
-    Private Shared Function Main() As FrmMain
-        If Not My.Forms.FrmMain.Visible Then
-            Answer(My.Forms.dlgConfirmFileType, Nothing)
-            My.Forms.FrmMain.Show()
-            Assert.Equal(0, My.Forms.FrmMain.m_nChildWins)
-        End If
-        Return My.Forms.FrmMain
-    End Function
-
-    ' When oDlg shows: fill it and press OK, or press Cancel when fill is Nothing.
-    Private Shared Sub Answer(ByVal oDlg As Form, ByVal fill As Action)
-        Dim onShown As EventHandler = Nothing
-        onShown = Sub()
-                      RemoveHandler oDlg.Shown, onShown
-                      If fill Is Nothing Then
-                          CType(oDlg.CancelButton, Button).PerformClick()
-                      Else
-                          fill()
-                          CType(oDlg.AcceptButton, Button).PerformClick()
-                      End If
-                  End Sub
-        AddHandler oDlg.Shown, onShown
-    End Sub
-
-    Private Shared Function CloseNewest(ByVal oMain As FrmMain) As String
-        Dim oChild As frmProgram = CType(oMain.ActiveMdiChild, frmProgram)
-        oChild.m_bEdited = False
-        oChild.Close()
-        Return oChild.txtProgram.Text
-    End Function
-
     <Fact>
     Public Sub OpenByExtensionAndSaveWriteTheEditorText()
         Dim oMain As FrmMain = Main()
@@ -59,8 +26,8 @@ Public Class FrmMainTests
         Assert.Equal("10 REM SAVED", File.ReadAllText(Path.Combine(szDir, "b.bas")))
         Assert.False(oBas.m_bEdited)
 
-        CloseNewest(oMain)
-        CloseNewest(oMain)
+        CloseEditor(CType(oMain.ActiveMdiChild, frmProgram))
+        CloseEditor(CType(oMain.ActiveMdiChild, frmProgram))
         Assert.Equal("True False False", String.Join(" ", oMain.ToolStripMain.Visible, oMain.ToolStripProgram.Visible, oMain.CascadeToolStripMenuItem.Enabled))
     End Sub
 
@@ -69,7 +36,7 @@ Public Class FrmMainTests
         Dim oMain As FrmMain = Main()
         Answer(My.Forms.dlgNewLibrary, Sub() My.Forms.dlgNewLibrary.txtLibName.Text = "my lib")
         oMain.LibraryToolStripMenuItem.PerformClick()
-        Assert.Equal("CreateLibrary my_lib" & vbCrLf & vbCrLf & "*=$7000" & vbCrLf & vbCrLf & "varblock = $C000", CloseNewest(oMain).Trim())
+        Assert.Equal("CreateLibrary my_lib" & vbCrLf & vbCrLf & "*=$7000" & vbCrLf & vbCrLf & "varblock = $C000", CloseEditor(CType(oMain.ActiveMdiChild, frmProgram)).Trim())
     End Sub
 
     <Fact>
@@ -104,7 +71,7 @@ Public Class FrmMainTests
                                                      My.Forms.dlgCreateDATAFromMemory.txtBlockEnd.Text = "$3009"
                                                  End Sub)
         oMain.CreateDATAToolStripMenuItem.PerformClick()
-        Assert.Equal("1000 DATA 2,3,4,5,6,7,8,9" & vbCrLf & "1010 DATA 10" & vbCrLf, CloseNewest(oMain))
+        Assert.Equal("1000 DATA 2,3,4,5,6,7,8,9" & vbCrLf & "1010 DATA 10" & vbCrLf, CloseEditor(CType(oMain.ActiveMdiChild, frmProgram)))
         oMain.m_oMemory.Clear()
 
         Dim szFile As String = Path.GetTempFileName()
@@ -115,7 +82,7 @@ Public Class FrmMainTests
                                           My.Forms.dlgImportBin.txtSkip.Text = "1"
                                       End Sub)
         oMain.ImportBinary(szFile)
-        Assert.Equal("5 DATA 255,0" & vbCrLf & "15 DATA 66" & vbCrLf, CloseNewest(oMain))
+        Assert.Equal("5 DATA 255,0" & vbCrLf & "15 DATA 66" & vbCrLf, CloseEditor(CType(oMain.ActiveMdiChild, frmProgram)))
     End Sub
 
 End Class
