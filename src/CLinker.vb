@@ -279,7 +279,7 @@ Public Class cLinker
         If Dlg.ShowDialog = DialogResult.OK Then
             ' create new D64 image
             D64 = New cD64Image
-            ReDim Buffer(65535)
+            ReDim Buffer(m_nSize + 1)
 
             ' prg data with start address
             Buffer(0) = CByte(m_nStartAddress And &HFF)
