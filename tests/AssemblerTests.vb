@@ -23,12 +23,6 @@ Public Class AssemblerTests
         If m_oEditor IsNot Nothing Then CloseEditor(m_oEditor)
     End Sub
 
-    Private Shared ReadOnly Property AutoPrg As String
-        Get
-            Return FormTempAutoDirectoryName(My.Settings.cfgTempDir, My.Settings.cfgAutoPrg)
-        End Get
-    End Property
-
     Private Sub LoadHelloWorld()
         Editor.txtProgram.Text = ""
         Assert.True(New CTestProgs(Editor.txtProgram).SelectTestProgram("SAMPLEHelloWorld"))

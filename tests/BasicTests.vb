@@ -11,17 +11,9 @@ Public Class BasicTests
         Return txt.Text
     End Function
 
-    ' SaveBinary(True) writes cfgTempDir\cfgAutoPrg. They are set to their defaults here, because
-    ' under Mono a Settings.Save blanks the string settings not read before it.
-    Private Shared Function AutoPrg() As String
-        My.Settings.cfgTempDir = "/tmp"
-        My.Settings.cfgAutoPrg = "myprg.prg"
-        Return "/tmp/myprg.prg"
-    End Function
-
     ' Tokenises the text as frmProgram.GeneratePrgToFile does.
     Private Shared Function GeneratePrg(ByVal szText As String) As String
-        Dim szPrg As String = AutoPrg()
+        Dim szPrg As String = AutoPrg
         Dim oPrg As New CVIC20Prg("")
         Main().m_bPrgError = False
         oPrg.m_oBasic.LoadScreenCodes()
@@ -135,7 +127,7 @@ Public Class BasicTests
     <Fact>
     Public Sub UnknownScreenCodeIsReportedAndNoFileIsWritten()
         Main().oTrace.Clear()
-        Dim szPrg As String = AutoPrg()
+        Dim szPrg As String = AutoPrg
         File.Delete(szPrg)
         Dim frm As frmProgram = OpenEditor("BASIC")
         Try

@@ -57,8 +57,7 @@ Public Class ImageTests
         Dim oLinker As New cLinker
         oLinker.Link(cPrgs)
         oLinker.Save("AUTOPRGFILE")
-        Dim szFile As String = FormTempAutoDirectoryName(My.Settings.cfgTempDir, My.Settings.cfgAutoPrg)
-        Assert.Equal(New Byte() {&H0, &H10, &HA9, &H1, &HEA, &HEA, &H60}, File.ReadAllBytes(szFile))
+        Assert.Equal(New Byte() {&H0, &H10, &HA9, &H1, &HEA, &HEA, &H60}, File.ReadAllBytes(AutoPrg))
     End Sub
 
 End Class

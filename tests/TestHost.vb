@@ -53,6 +53,13 @@ Friend Module TestHost
         Return f
     End Function
 
+    ' The file that Generate and Launch and AUTOPRGFILE write: cfgTempDir\cfgAutoPrg.
+    Friend ReadOnly Property AutoPrg As String
+        Get
+            Return FormTempAutoDirectoryName(My.Settings.cfgTempDir, My.Settings.cfgAutoPrg)
+        End Get
+    End Property
+
     ''' <summary>
     ''' Closes the window without the save question; returns its text.
     ''' </summary>
