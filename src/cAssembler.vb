@@ -218,8 +218,8 @@ Public Class cAssembler
 
         ' Equate: name = value in column 0
         nEq = InStr(szRest, "=")
-        If nEq > 0 AndAlso Not Char.IsWhiteSpace(szRest(0)) AndAlso IsName(Trim(Left(szRest, nEq - 1))) AndAlso szRest.Split("="c).Length = 2 Then
-            szLabel = Trim(Left(szRest, nEq - 1))
+        If nEq > 0 AndAlso Not Char.IsWhiteSpace(szRest(0)) AndAlso IsName(Left(szRest, nEq - 1).Trim()) AndAlso szRest.Split("="c).Length = 2 Then
+            szLabel = Left(szRest, nEq - 1).Trim()
             nErr = Eval(Mid(szRest, nEq + 1), nValue)
             If nErr <> gnErrNoError Then Return nErr
             If Not Define(szLabel) Then Return gnErrInvalidVarLabel

@@ -129,6 +129,7 @@ Public Class CVIC20Prg
                 Dim nNext As Integer = 0
                 Dim nLoadAddress As Long = 0
                 Dim nFileSize As Long = GetFileSize(FileName)
+                Dim nDataStart As Integer = 2
 
 
                 Try
@@ -145,6 +146,7 @@ Public Class CVIC20Prg
                             ' info reaches the header.
                             For x As Integer = 0 To oT64Header.GetUsedEntries - 1
                                 oT64Record.ReadRecord(oBR)
+                                If x = 0 Then nDataStart = BitConverter.ToInt32(oT64Record.byOffset, 0)
                                 sImportInfo = oT64Record.GetRecordInfo
                             Next
                         End If
@@ -259,9 +261,10 @@ Public Class CVIC20Prg
                 ' bytes.
                 m_byBuffer = oBR.ReadBytes(m_byBuffer.Length)
                 Dim nLineLength As Integer
-                ' Index 2 skips the load address. Each line then holds a two-byte link, a two-byte
+                ' Index 2 skips the load address; a .t64's program starts at its first record's data
+                ' offset, with no load address. Each line then holds a two-byte link, a two-byte
                 ' line number, its text and a zero byte.
-                Dim nLinePos As Integer = 2
+                Dim nLinePos As Integer = nDataStart
                 nLineLength = m_byBuffer.Length
                 nLineLength = nLineLength + 10
                 ' Ten extra zero bytes let the look-ahead reads at nLinePos + 1 and + 2 land on

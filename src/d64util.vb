@@ -166,7 +166,7 @@ Public Class cD64Image
         If byBuffer.Length <= 252 Then
             'Place a TS link record to end the links for the current program
             m_byImage(m_lBase + 0) = 0
-            m_byImage(m_lBase + 1) = byBuffer.Length
+            m_byImage(m_lBase + 1) = byBuffer.Length + 1
             'save all the data, this will take one sector
             For byPGMData = 0 To byBuffer.Length - 1
                 m_byImage(m_lBase + 2 + byPGMData) = byBuffer(byPGMData)

@@ -121,7 +121,7 @@ Public Class dlgSaveMemBlock
         m_nEndAddress = 0
         ' The BASIC flag is not reset here. It follows the checkbox only through its change
         ' handler.
-        m_bIncludeAddress = False
+        m_bIncludeAddress = optIncludeAddress.Checked
     End Sub
 
     Private Sub optIncludeAddress_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optIncludeAddress.CheckedChanged

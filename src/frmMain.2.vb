@@ -206,7 +206,7 @@ Partial Public Class FrmMain
         ToolStripStatusLabelConfig.Text = "Current Configuration : " & szStatus
     End Sub
 
-    Private Sub FrmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub FrmMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Paint
         ToolStripStatusLabelCaps.Enabled = Control.IsKeyLocked(Keys.CapsLock)
         UpdateConfigLabel()
     End Sub
@@ -357,7 +357,7 @@ Partial Public Class FrmMain
     Private Sub LibraryFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LibraryFileToolStripMenuItem.Click
         Dim oDlg As New dlgBrowseLib
         oDlg.IsFileOpen = True
-        If oDlg.ShowDialog() = Windows.Forms.DialogResult.OK Then OpenProgram(oDlg.FileName, gszPrgLibrary)
+        If oDlg.ShowDialog() = Windows.Forms.DialogResult.OK AndAlso oDlg.FileName IsNot Nothing Then OpenProgram(oDlg.FileName, gszPrgLibrary)
     End Sub
 
     Private Sub ToolStripButtonImportBasic_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonImportBasic.Click, ToolStripButton3.Click, BASICFileToolStripMenuItem1.Click

@@ -58,10 +58,6 @@ Public Class AssemblerTests
     End Sub
 
     ' Generate .p00 asks for the name and the file in two dialogs; the timer answers them.
-    Private Shared Function Descendants(ByVal oControl As Control) As IEnumerable(Of Control)
-        Return oControl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
-    End Function
-
     <Fact>
     Public Sub HelloWorldGoesToP00File()
         Dim szFile As String = Path.Combine(Path.GetTempPath(), "hello.p00")
@@ -73,8 +69,7 @@ Public Class AssemblerTests
                                             CType(f, dlgP00Name).txtP00Name.Text = "HELLO"
                                             CType(f, dlgP00Name).OK_Button.PerformClick()
                                         ElseIf f.Text = "Save As" Then
-                                            Descendants(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = szFile
-                                            Descendants(f).OfType(Of Button).First(Function(c) c.Text = "Save").PerformClick()
+                                            AnswerSaveAs(f, szFile)
                                         End If
                                     Next
                                 End Sub
@@ -188,7 +183,7 @@ Public Class AssemblerTests
             " LDA #%1010" & vbCrLf & " LDA #@17" & vbCrLf & " LDA #010" & vbCrLf & " LDA #ptr+1-2" & vbCrLf &
             "fwd byte 1,$FF ; comment" & vbCrLf & " word $1234, fwd" & vbCrLf & " text 'AB@;'" & vbCrLf & " fltp 1, 10" & vbCrLf &
             " ifdef ptr" & vbCrLf & " byte 7" & vbCrLf & " else" & vbCrLf & " byte 8" & vbCrLf & " endif" & vbCrLf &
-            " ifdef zpl" & vbCrLf & " byte 9" & vbCrLf & " endif" & vbCrLf & " incbin '" & szBin & "'" & vbCrLf & "zpl = 2", "PRGMEM"))
+            " ifdef zpl" & vbCrLf & " byte 9" & vbCrLf & " endif" & vbCrLf & " incbin '" & szBin & "'" & vbCrLf & "zpl" & vbTab & "= 2", "PRGMEM"))
         Assert.Equal(New Byte() {&HA5, &HFB, &H8D, &H10, &H30, &HAD, 2, 0, &HA9, &HA, &HA9, &HF, &HA9, &HA, &HA9, &HFA,
             1, &HFF, &H34, &H12, &H10, &H30, 1, 2, 0, &H3B, &H81, 0, 0, 0, 0, &H84, &H20, 0, 0, 0, 7, &HDE, &HAD},
             Ram(&H3000, 39))

@@ -125,6 +125,22 @@ Public Class BasicTests
     End Sub
 
     <Fact>
+    Public Sub T64ImportsTheProgramFromItsDataOffset()
+        Dim szText As String = "10 PRINT ""{clear}HELLO""" & vbCrLf & "20 X=X+1" & vbCrLf & "30 GOTO 10"
+        Dim byPrg As Byte() = File.ReadAllBytes(GeneratePrg(szText))
+        ' A 64-byte header, one 32-byte entry at $1001 whose data starts at $60, then the program
+        Dim byT64(&H5F) As Byte
+        Text.Encoding.ASCII.GetBytes("VIC20 tape image file").CopyTo(byT64, 0)
+        byT64(34) = 1 : byT64(36) = 1
+        byT64(64) = 1 : byT64(65) = 1 : byT64(66) = 1 : byT64(67) = &H10 : byT64(72) = &H60
+        Dim szT64 As String = Path.Combine(Path.GetTempPath(), "basictests.t64")
+        File.WriteAllBytes(szT64, byT64.Concat(byPrg.Skip(2)).ToArray())
+        Dim szImport As String = ""
+        Assert.Empty(WithDialogs(Sub() szImport = New CVIC20Prg("").ImportPrg(szT64)))
+        Assert.EndsWith(vbCrLf & szText & vbCrLf, szImport)
+    End Sub
+
+    <Fact>
     Public Sub UnknownScreenCodeIsReportedAndNoFileIsWritten()
         Main().oTrace.Clear()
         Dim szPrg As String = AutoPrg

@@ -56,6 +56,25 @@ Public Class FrmMainTests
         oMain.CopyToolStripMenuItem.PerformClick()
         Assert.Equal(New Byte() {&HAA, &HAA, 0}, oMain.m_oMemory.m_byRAM.Skip(&H2000).Take(3).ToArray())
         Assert.Equal(0, oMain.m_oMemory.m_byRAM(&HFFF))
+
+        ' Save writes the load address each time the box is ticked
+        Dim cSaved As New List(Of Byte())
+        Dim szFile As String = Path.GetTempFileName()
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Save As").ToList().ForEach(Sub(f) AnswerSaveAs(f, szFile))
+        oTimer.Start()
+        For Each bInclude As Boolean In {True, True, False}
+            File.Delete(szFile)
+            Answer(My.Forms.dlgSaveMemBlock, Sub()
+                                                 My.Forms.dlgSaveMemBlock.txtBlockStart.Text = "$1000"
+                                                 My.Forms.dlgSaveMemBlock.txtBlockEnd.Text = "$1001"
+                                                 My.Forms.dlgSaveMemBlock.optIncludeAddress.Checked = bInclude
+                                             End Sub)
+            oMain.SaveToolStripMenuItem1.PerformClick()
+            cSaved.Add(File.ReadAllBytes(szFile))
+        Next
+        oTimer.Dispose()
+        Assert.Equal({New Byte() {0, &H10, &HAA, &HAA}, New Byte() {0, &H10, &HAA, &HAA}, New Byte() {&HAA, &HAA}}, cSaved)
         oMain.ClearToolStripMenuItem.PerformClick()
         Assert.DoesNotContain(oMain.m_oMemory.m_byRAM, Function(b) b <> 0)
     End Sub

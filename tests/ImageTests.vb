@@ -6,11 +6,14 @@ Public Class ImageTests
 
     <Fact>
     Public Sub D64ImageKeepsAProgramThatComesBackFromItsDirectory()
-        Dim szImage As String = Path.Combine(Path.GetTempPath(), "imgtest.d64")
-        Dim byPrg(599) As Byte
-        For i As Integer = 0 To byPrg.Length - 1
-            byPrg(i) = CByte(i Mod 251)
+        For Each nLength As Integer In {600, 10}
+            D64ImageKeeps(Enumerable.Range(0, nLength).Select(Function(i) CByte(i Mod 251)).ToArray())
         Next
+    End Sub
+
+    ' A program of over 252 bytes takes a chain of sectors, a shorter one a single sector.
+    Private Shared Sub D64ImageKeeps(ByVal byPrg As Byte())
+        Dim szImage As String = Path.Combine(Path.GetTempPath(), "imgtest" & byPrg.Length & ".d64")
         Dim oNew As New cD64Image
         oNew.CreateNewImage("TESTDISK", 26)
         oNew.AddFile("HELLO", byPrg)

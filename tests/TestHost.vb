@@ -53,6 +53,16 @@ Friend Module TestHost
         Return f
     End Function
 
+    Private Function Descendants(ByVal oControl As Control) As IEnumerable(Of Control)
+        Return oControl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
+    End Function
+
+    ' Types szFile into a Save As file dialog and presses its Save button.
+    Friend Sub AnswerSaveAs(ByVal f As Form, ByVal szFile As String)
+        Descendants(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = szFile
+        Descendants(f).OfType(Of Button).First(Function(c) c.Text = "Save").PerformClick()
+    End Sub
+
     ' The file that Generate and Launch and AUTOPRGFILE write: cfgTempDir\cfgAutoPrg.
     Friend ReadOnly Property AutoPrg As String
         Get
