@@ -61,22 +61,17 @@ Public Class AssemblerTests
     <Fact>
     Public Sub HelloWorldGoesToP00File()
         Dim szFile As String = Path.Combine(Path.GetTempPath(), "hello.p00")
-        Dim oTimer As New Timer With {.Interval = 200}
         File.Delete(szFile)
-        AddHandler oTimer.Tick, Sub()
-                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                        If TypeOf f Is dlgP00Name Then
-                                            CType(f, dlgP00Name).txtP00Name.Text = "HELLO"
-                                            CType(f, dlgP00Name).OK_Button.PerformClick()
-                                        ElseIf f.Text = "Save As" Then
-                                            AnswerSaveAs(f, szFile)
-                                        End If
-                                    Next
-                                End Sub
         LoadHelloWorld()
-        oTimer.Start()
-        Editor.ToolStripMenuItemGenp00_Click(Nothing, EventArgs.Empty)
-        oTimer.Stop()
+        WhileOpen(Sub() Editor.ToolStripMenuItemGenp00_Click(Nothing, EventArgs.Empty),
+                  Sub(f)
+                      If TypeOf f Is dlgP00Name Then
+                          CType(f, dlgP00Name).txtP00Name.Text = "HELLO"
+                          CType(f, dlgP00Name).OK_Button.PerformClick()
+                      ElseIf f.Text = "Save As" Then
+                          AnswerSaveAs(f, szFile)
+                      End If
+                  End Sub)
         Dim byHeader As Byte() = System.Text.Encoding.ASCII.GetBytes("C64File" & vbNullChar & "HELLO").Concat(New Byte(12) {}).ToArray
         Assert.Equal(byHeader.Concat({CByte(0), CByte(&H14)}).Concat(HelloBytes), File.ReadAllBytes(szFile))
     End Sub

@@ -47,25 +47,16 @@ Public Class BasicTests
     ' dialog (message box or file dialog), whose titles are returned.
     Private Shared Function WithDialogs(ByVal oAction As Action) As List(Of String)
         Dim cShown As New List(Of String)
-        Dim oTimer As New Timer With {.Interval = 200}
-        AddHandler oTimer.Tick, Sub()
-                                    For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                        Dim dlg As dlgD64Image = TryCast(oForm, dlgD64Image)
-                                        If dlg IsNot Nothing AndAlso dlg.lstD64.Items.Count > 0 Then
-                                            dlg.lstD64.SelectedIndex = 0
-                                            dlg.OK_Button.PerformClick()
-                                        ElseIf oForm.GetType().Assembly Is GetType(Form).Assembly Then
-                                            cShown.Add(oForm.Text)
-                                            oForm.Close()
-                                        End If
-                                    Next
-                                End Sub
-        oTimer.Start()
-        Try
-            oAction()
-        Finally
-            oTimer.Dispose()
-        End Try
+        WhileOpen(oAction, Sub(oForm)
+                               Dim dlg As dlgD64Image = TryCast(oForm, dlgD64Image)
+                               If dlg IsNot Nothing AndAlso dlg.lstD64.Items.Count > 0 Then
+                                   dlg.lstD64.SelectedIndex = 0
+                                   dlg.OK_Button.PerformClick()
+                               ElseIf oForm.GetType().Assembly Is GetType(Form).Assembly Then
+                                   cShown.Add(oForm.Text)
+                                   oForm.Close()
+                               End If
+                           End Sub)
         Return cShown
     End Function
 

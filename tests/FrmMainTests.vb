@@ -60,9 +60,6 @@ Public Class FrmMainTests
         ' Save writes the load address each time the box is ticked
         Dim cSaved As New List(Of Byte())
         Dim szFile As String = Path.GetTempFileName()
-        Dim oTimer As New Timer With {.Interval = 200}
-        AddHandler oTimer.Tick, Sub() Application.OpenForms.Cast(Of Form).Where(Function(f) f.Text = "Save As").ToList().ForEach(Sub(f) AnswerSaveAs(f, szFile))
-        oTimer.Start()
         For Each bInclude As Boolean In {True, True, False}
             File.Delete(szFile)
             Answer(My.Forms.dlgSaveMemBlock, Sub()
@@ -70,10 +67,9 @@ Public Class FrmMainTests
                                                  My.Forms.dlgSaveMemBlock.txtBlockEnd.Text = "$1001"
                                                  My.Forms.dlgSaveMemBlock.optIncludeAddress.Checked = bInclude
                                              End Sub)
-            oMain.SaveToolStripMenuItem1.PerformClick()
+            WhileOpen(Sub() oMain.SaveToolStripMenuItem1.PerformClick(), Sub(f) If f.Text = "Save As" Then AnswerSaveAs(f, szFile))
             cSaved.Add(File.ReadAllBytes(szFile))
         Next
-        oTimer.Dispose()
         Assert.Equal({New Byte() {0, &H10, &HAA, &HAA}, New Byte() {0, &H10, &HAA, &HAA}, New Byte() {&HAA, &HAA}}, cSaved)
         oMain.ClearToolStripMenuItem.PerformClick()
         Assert.DoesNotContain(oMain.m_oMemory.m_byRAM, Function(b) b <> 0)

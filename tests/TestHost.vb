@@ -57,6 +57,18 @@ Friend Module TestHost
         Return oControl.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
     End Function
 
+    ' Runs the action while a timer hands each open form to onForm, which answers the dialogs.
+    Friend Sub WhileOpen(ByVal oAction As Action, ByVal onForm As Action(Of Form))
+        Dim oTimer As New Timer With {.Interval = 200}
+        AddHandler oTimer.Tick, Sub() Application.OpenForms.Cast(Of Form).ToList().ForEach(onForm)
+        oTimer.Start()
+        Try
+            oAction()
+        Finally
+            oTimer.Dispose()
+        End Try
+    End Sub
+
     ' Types szFile into a Save As file dialog and presses its Save button.
     Friend Sub AnswerSaveAs(ByVal f As Form, ByVal szFile As String)
         Descendants(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = szFile
