@@ -567,6 +567,7 @@ Public Class cD64Image
         Catch ex As System.IO.EndOfStreamException
             bReadflag = False
         End Try
+        brPRG.Close()
 
         'Reads a complete image of the given file and gives the directory
         'of the file.

@@ -11,7 +11,8 @@ Public Class ImageTests
         Next
     End Sub
 
-    ' A program of over 252 bytes takes a chain of sectors, a shorter one a single sector.
+    ' A program of over 252 bytes takes a chain of sectors, a shorter one a single sector. The
+    ' image is read by Import BASIC's dialog, then written over in the same run.
     Private Shared Sub D64ImageKeeps(ByVal byPrg As Byte())
         Dim szImage As String = Path.Combine(Path.GetTempPath(), "imgtest" & byPrg.Length & ".d64")
         Dim oNew As New cD64Image
@@ -19,14 +20,14 @@ Public Class ImageTests
         oNew.AddFile("HELLO", byPrg)
         oNew.SaveImage(szImage)
 
-        Dim oRead As New cD64Image
-        oRead.GetPRGImage(szImage)
-        Dim lst As New ListBox
-        oRead.DisplayDirectory(lst)
-        Assert.Equal(1, lst.Items.Count)
-        Assert.StartsWith("HELLO", CStr(lst.Items(0)))
-        oRead.GetProgram(1)
+        Dim dlg As New dlgD64Image(szImage)
+        Answer(dlg, Sub() dlg.lstD64.SelectedIndex = 0)
+        Assert.Equal(DialogResult.OK, dlg.ShowDialog())
+        Assert.Equal(1, dlg.lstD64.Items.Count)
+        Assert.StartsWith("HELLO", CStr(dlg.lstD64.Items(0)))
         Assert.Equal(byPrg, File.ReadAllBytes(My.Settings.cfgD64TempFile))
+        oNew.SaveImage(szImage)
+        Assert.Equal(174848, New FileInfo(szImage).Length)
     End Sub
 
     <Fact>
