@@ -109,7 +109,7 @@ Public Class cByteBuffer
             End If
         Next i
         'copy assembled prg to m_byBuffer
-        For n = 0 To m_nSize
+        For n = 0 To m_nSize - 1
             m_byBuffer(n) = nMem(n)
         Next n
 
