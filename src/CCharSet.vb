@@ -1081,13 +1081,16 @@ Public Class CCharSet
             ' character file. XML files are not accepted by this method; LoadCharSetFromXML
             ' handles both formats.
             If strIn Is Nothing Then
-
+                Reader.Close()
+                Return False
             ElseIf strIn <> "## VIC20PrgGen CHARACTER DATA FILE V1 ##" Then
-                MessageBox.Show("This isn''t a valid character data file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("This isn't a valid character data file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                Reader.Close()
                 Return False
             End If
             Dim nIndex As Integer
 
+            Try
             Do
                 ' The identifier line has already been consumed, so this loop skips only the "#"
                 ' comment block. The first line that does not start with "#" must hold the
@@ -1123,7 +1126,9 @@ Public Class CCharSet
                 m_oChars(nCharCode).SetModded(True)
             Next
 
-            Reader.Close()
+            Finally
+                Reader.Close()
+            End Try
             Return True
         End If
         Return False
@@ -1186,10 +1191,12 @@ Public Class CCharSet
 
 
                     Case Else
-                        MessageBox.Show("This isn''t a valid character data file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        MessageBox.Show("This isn't a valid character data file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                         Return False
 
                 End Select
+            Else
+                Return False
             End If
             Return True
         End If
@@ -1245,6 +1252,7 @@ Public Class CCharSet
         Dim strIn As String = ""
         Dim nIndex As Integer
 
+        Try
         Do
             ' This loop skips every line starting with "#". That includes the identifier line
             ' itself, because it begins with "##". So this method needs no separate header check,
@@ -1271,7 +1279,9 @@ Public Class CCharSet
             m_oChars(nCharCode).SetModded(True)
         Next
 
-        Reader.Close()
+        Finally
+            Reader.Close()
+        End Try
         LoadTextFile = True
 
     End Function
@@ -1296,6 +1306,7 @@ Public Class CCharSet
         ' are passed to SetCharData.
         Dim nData(8) As Byte
 
+        Try
         Do While Reader.Read()
 
             nType = Reader.NodeType
@@ -1345,7 +1356,9 @@ Public Class CCharSet
 
             End Select
         Loop
-        Reader.Close()
+        Finally
+            Reader.Close()
+        End Try
         LoadXMLFile = True
 
     End Function
