@@ -80,10 +80,17 @@ Public Class CMemory
         Dim nCount As Integer
 
         ' Both ends are inclusive; start &H1000 and end &H10FF copy 256 bytes.
-        For nCount = nStartAddress To nEndAddress
-            m_byRAM(nDestAddress) = m_byRAM(nCount)
-            nDestAddress = nDestAddress + 1
-        Next
+        If nDestAddress > nStartAddress Then
+            ' Copy from the top down so an overlapping source is read before it is overwritten
+            For nCount = nEndAddress To nStartAddress Step -1
+                m_byRAM(nDestAddress + nCount - nStartAddress) = m_byRAM(nCount)
+            Next
+        Else
+            For nCount = nStartAddress To nEndAddress
+                m_byRAM(nDestAddress) = m_byRAM(nCount)
+                nDestAddress = nDestAddress + 1
+            Next
+        End If
 
         Updated = True
         Return nResult
@@ -152,13 +159,13 @@ Public Class CMemory
             Catch eEnd
 
                 bnRet = False
+            Finally
+                ' close stream writer
+                nosWriter.Close()
+
+                ' close file stream
+                fsOut.Close()
             End Try
-
-            ' close stream writer
-            nosWriter.Close()
-
-            ' close file stream
-            fsOut.Close()
 
             Trace.WriteLine(nStartAddress.ToString)
 
@@ -220,12 +227,12 @@ Public Class CMemory
 
                 ' Read until end of data
                 bnRet = True
-                ' End of file raises EndOfStreamException, and that is the only way out of this
-                ' loop.
+                ' The loop ends at the end of memory, or when end of file raises
+                ' EndOfStreamException.
                 Try
 
                     ' Read memory
-                    Do While bnRet
+                    Do While bnRet AndAlso nStartAddress < m_byRAM.Length
                         m_byRAM(nStartAddress) = nisReader.ReadByte()
                         nStartAddress = nStartAddress + 1
                     Loop
@@ -249,7 +256,7 @@ Public Class CMemory
             Else
 
                 ' Display a message box error if file does not exist
-                MessageBox.Show("Can''t find requested file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Can't find requested file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
 
             'Tell everyone to update
