@@ -79,12 +79,12 @@ Public Class CT64Header
 			Exit Function
 		End If
 
-		' nUsed is built from bytes 34-35 and nTotal from bytes 36-37, low byte first.
-		nUsed = byMaxFiles(0) Or byMaxFiles(1) << 8 'make value
-		nTotal = byNumFiles(0) Or byNumFiles(1) << 8 'make value
+		' nUsed is built from bytes 36-37 and nTotal from bytes 34-35, low byte first.
+		nUsed = byNumFiles(0) Or byNumFiles(1) << 8 'make value
+		nTotal = byMaxFiles(0) Or byMaxFiles(1) << 8 'make value
 
 		'check if contains data
-		If nTotal = 0 Or nUsed > nTotal Then
+		If nUsed = 0 Or nUsed > nTotal Then
 			Trace.WriteLine("File is not a T64 archive")
 			ReadHeader = False
 			Exit Function
@@ -145,7 +145,7 @@ Public Class CT64Header
 		Next 
 
 		szTitle = ""
-		For b = 0 To 22
+		For b = 0 To 23
 			If Not byTitle(b) = 0 Then
 				szTitle = szTitle & Chr(byTitle(b))
 			Else

@@ -39,6 +39,9 @@ Public Class ImageTests
         byRecord(0) = 1 : byRecord(1) = 1 : byRecord(2) = &H1 : byRecord(3) = &H10
         Dim oHeader As New CT64Header
         Assert.True(oHeader.ReadHeader(New BinaryReader(New MemoryStream(byHeader))))
+        ' An archive with more slots than files
+        byHeader(34) = 30
+        Assert.True(New CT64Header().ReadHeader(New BinaryReader(New MemoryStream(byHeader))))
         Dim oRecord As New CT64Record
         oRecord.ReadRecord(New BinaryReader(New MemoryStream(byRecord)))
         Assert.Equal(New Byte() {&H1, &H10}, oRecord.byStartAddress.Take(2).ToArray())
