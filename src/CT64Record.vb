@@ -81,7 +81,7 @@ Public Class CT64Record
 		szOut = ""
 		szName = ""
 		' The name stops at the first zero byte.
-		For b = 0 To 14
+		For b = 0 To 15
 			If Not(byFilename(b) = 0) Then
 				szName = szName & Chr(byFilename(b))
 			Else
