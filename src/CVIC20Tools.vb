@@ -67,6 +67,8 @@ Public Class CVIC20Tools
 
             'Parse ON GOTO or ON GOSUB first
             nGotoPos = InStr(strLine, "ON", CompareMethod.Text)
+            ' An ON with no GOTO or GOSUB after it is part of a name, as in CON=5.
+            If nGotoPos > 0 AndAlso InStr(nGotoPos, strLine, "GO", CompareMethod.Text) = 0 Then nGotoPos = 0
             If nGotoPos > 0 Then
                 If ValidToken(szSrc(nIdx), nGotoPos) Then
                     ' Indices 0 to 50 give 51 slots. The array is a reference, so GetONLineNumbers
@@ -75,27 +77,29 @@ Public Class CVIC20Tools
                     nOnNumbers = GetONLineNumbers(strLine, nGotoPos, aryOnNumbers)
                     nPos2 = 0  'Position before next comma to next comma else end of line
                     strNewLine = strLine
+                    nPos = Len(strLine)
                     Do
                         ' Get new line number. If it is -1 then display warning that line # 
                         '   does not refer to a line number.
                         nLine = GetONTargetLineNumber(cLineNumbers, szSrc, aryOnNumbers(nPos2))
+                        If aryOnNumbers(nPos2) <> "" Then nPos = InStrRev(strLine, aryOnNumbers(nPos2), nPos) - 1
                         If Not nLine = -1 Then
                             ' nLine is that ordinal, and the final loop hands out nStart, nStart +
                             ' nIncrement, and so on to non-label lines in order. This therefore
                             ' predicts the target's new number. Example: nStart 100, nIncrement 10
                             ' and nLine 2 give 120.
                             strNewLineNumber = nStart + nLine * nIncrement
-                            ' Replace swaps every occurrence of the old digit text anywhere in the
-                            ' line, not only at the target's position.
-                            strNewLine = Replace(strLine, aryOnNumbers(nPos2), strNewLineNumber, 1, -1)
-                        Else
+                            ' Only the digits at this target's own position are swapped, working
+                            ' from the last target back towards the keyword.
+                            strNewLine = Left(strLine, nPos) & strNewLineNumber & Mid(strLine, nPos + 1 + Len(aryOnNumbers(nPos2)))
+                        ElseIf aryOnNumbers(nPos2) <> "" Then
                             FrmMain.oTrace.TraceWarning("Line """ & szSrc(nIdx) & """ does not refer to an existing line number.")
                         End If
                         nPos2 += 1
                         ' Feeding each result back into strLine makes the replacements build up,
                         ' so the line stored at 84 carries every converted target.
                         strLine = strNewLine
-                    Loop Until aryOnNumbers(nPos2) = ""
+                    Loop Until nPos2 >= nOnNumbers
                     szSrc(nIdx) = strNewLine
                     bLabeled = True
                 End If
@@ -110,7 +114,7 @@ Public Class CVIC20Tools
                         nLine = GetTargetLineNumber(cLineNumbers, szSrc, strLine, nGotoPos, 4, szGoto)
                         If Not nLine = -1 Then
                             strNewLineNumber = nStart + nLine * nIncrement
-                            szSrc(nIdx) = Replace(strLine, szGoto, strNewLineNumber, 1, -1)
+                            szSrc(nIdx) = Left(strLine, nGotoPos - 1) & Replace(strLine, szGoto, strNewLineNumber, nGotoPos, 1)
                         Else
                             FrmMain.oTrace.TraceWarning("Line """ & strLine & """ does not refer to an existing line number.")
                         End If
@@ -128,7 +132,7 @@ Public Class CVIC20Tools
                         nLine = GetTargetLineNumber(cLineNumbers, szSrc, strLine, nGotoPos, 5, szGosub)
                         If Not nLine = -1 Then
                             strNewLineNumber = nStart + nLine * nIncrement
-                            szSrc(nIdx) = Replace(strLine, szGosub, strNewLineNumber, 1, -1)
+                            szSrc(nIdx) = Left(strLine, nGotoPos - 1) & Replace(strLine, szGosub, strNewLineNumber, nGotoPos, 1)
                         Else
                             FrmMain.oTrace.TraceWarning("Line """ & strLine & """ does not refer to an existing line number.")
                         End If
@@ -148,7 +152,7 @@ Public Class CVIC20Tools
                         nLine = GetTargetLineNumber(cLineNumbers, szSrc, strLine, nGotoPos, 4, szThen)
                         If Not nLine = -1 Then
                             strNewLineNumber = nStart + nLine * nIncrement
-                            szSrc(nIdx) = Replace(strLine, szThen, strNewLineNumber, 1, -1)
+                            szSrc(nIdx) = Left(strLine, nGotoPos - 1) & Replace(strLine, szThen, strNewLineNumber, nGotoPos, 1)
                         End If
                         bLabeled = True
                     End If
@@ -233,7 +237,7 @@ Public Class CVIC20Tools
         nPosLN = 0  'Position of ONLN element in strLineNumbers array
         bFoundStart = True
         ' Only the first slot is cleared here. The later slots start as Nothing after the caller's
-        ' ReDim, which VB compares equal to "", and Renumber's loop stops at the first such slot.
+        ' ReDim, which VB compares equal to "", and Renumber's loop passes over such slots.
         ' Two non-digits in a row, as in "100, 200", leave an empty slot between targets.
         strLineNumbers(nPosLN) = ""
         While bFoundStart
@@ -347,7 +351,7 @@ Public Class CVIC20Tools
         Dim nTargetLine As Integer = -1, nIdx As Integer, nLabels As Integer
         Dim szLabelLine As String
 
-        ' An empty slot from GetONLineNumbers yields -1, which Renumber reports as a warning.
+        ' An empty slot from GetONLineNumbers yields -1, which Renumber passes over without a warning.
         If strLineNumber = "" Or strLineNumber = vbNullString Then Return -1
         nLabels = 0
         nIdx = 0
@@ -378,14 +382,15 @@ Public Class CVIC20Tools
 
         ' A line with no quotes is valid unless REM ruled it out above.
         If InStr(szLine, """") <= 0 Then Return True
-        ' Only the first pair of quotes is examined, and the keyword counts only if it starts
-        ' after the closing quote. nCharPos is 1-based from InStr while nIdx is 0-based, so
-        ' nCharPos > nIdx means the keyword starts past that quote.
+        ' Only the first pair of quotes is examined, and the keyword counts if it starts before
+        ' the opening quote or after the closing quote. nCharPos is 1-based from InStr while nIdx
+        ' is 0-based, so nCharPos > nIdx means the keyword starts past that quote.
         For nIdx = 0 To Len(szLine) - 1
-            ' With a single quote the loop ends without returning, and the function yields False,
-            ' the Boolean default.
+            ' With a single quote before the keyword the loop ends without returning, and the
+            ' function yields False, the Boolean default.
             If szLine.Chars(nIdx) = """" Then
                 nQuotes += 1
+                If nQuotes = 1 And nCharPos <= nIdx Then Return True
                 If nQuotes = 2 Then
                     If nCharPos > nIdx Then
                         Return True
@@ -556,7 +561,7 @@ Public Class CVIC20Tools
                 Return "##NOCHANGE##"
             End If
 
-            If InStr(szline, "=") > 0 Then
+            If InStr(Split(szline, ";")(0), "=") > 0 Then
                 'Line may contain both = and ;. split at ;
                 nPos = InStr(szline, ";")
                 If nPos > 0 Then
@@ -568,8 +573,8 @@ Public Class CVIC20Tools
                 szFxLine = szFxLine.Replace(" ", "")
                 szFxLine = szFxLine.Replace(vbTab, "")
                 RmSplit = szFxLine.Split("=")
-                ' This is reached when the only "=" sat in the comment just removed. The original
-                ' line is then returned with vbCrLf appended.
+                ' If no "=" is left once the comment is removed, the original line is returned
+                ' with vbCrLf appended.
                 If RmSplit.GetUpperBound(0) < 1 Then
                     'Probably not an equate after all but still has = sign.
                     Return sOrigLine & vbCrLf
@@ -918,11 +923,11 @@ Public Class CVIC20Tools
                 nCharIdx = 0
                 szTline = Trim(szSrc(nIndex))
 
-                While IsNumeric(szTline.Chars(nCharIdx))
+                While nCharIdx < Len(szTline) AndAlso IsNumeric(szTline.Chars(nCharIdx))
                     nCharIdx += 1
                 End While
                 'nCharIdx now holds pos of first char after
-                If szTline.Chars(nCharIdx) <> " " Then
+                If nCharIdx < Len(szTline) AndAlso szTline.Chars(nCharIdx) <> " " Then
                     szSrc(nIndex) = szTline.Insert(nCharIdx, " ")
                 Else
                     szSrc(nIndex) = szTline

@@ -149,6 +149,22 @@ Public Class BasicTests
     End Sub
 
     <Fact>
+    Public Sub RenumberMovesEachJumpTargetWithItsLine()
+        Dim frm As frmProgram = OpenEditor("BASIC")
+        Try
+            frm.txtProgram.Text = "5 X=5: ON X GOTO 5, 7" & vbCrLf & "7 GOSUB 9: PRINT ""9""" & vbCrLf & "9 RETURN"
+            Answer(My.Forms.dlgRenumber, Sub()
+                                             My.Forms.dlgRenumber.TxtStart.Text = "100"
+                                             My.Forms.dlgRenumber.TxtIncrement.Text = "10"
+                                         End Sub)
+            frm.ToolStripMenuItemRenumber.PerformClick()
+            Assert.Equal({"100 X=5: ON X GOTO 100, 110", "110 GOSUB 120: PRINT ""9""", "120 RETURN"}, frm.txtProgram.Lines)
+        Finally
+            CloseEditor(frm)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TokeniserRules()
         My.Settings.cfgCstNames.Add("maxx")
         My.Settings.cfgCstValues.Add("22")
