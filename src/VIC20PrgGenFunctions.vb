@@ -73,7 +73,14 @@ Module VIC20PrgGenFunctions
             nPos = InStr(szFloat, "1")
 
             'Find the decimal offset using the first MSB and convert to a postive power of 2
-            byEX = CByte(129 - nPos)
+            If nPos = 0 Then
+                byEX = 0
+            Else
+                byEX = CByte(129 - nPos)
+            End If
+            If nPos > 1 Then
+                szFloat = New String("0", nPos - 1) & GetMantissaAsBinary(CDbl(dMantissa * 2 ^ (nPos - 1)))
+            End If
 
             'Remove the leading zeroes and pad the end 
             szFloat = Right(szFloat, szFloat.Length - nPos + 1)
@@ -265,7 +272,9 @@ Module VIC20PrgGenFunctions
             End If
         End If
 
-        If bBadString Then
+        If nIn = 0 Then
+            Return szLine
+        ElseIf bBadString Then
             ' With no closing quote everything from the opening quote on is dropped.
             Return Left(szLine, nIn - 1)
         Else

@@ -182,6 +182,9 @@ Public Class AssemblerTests
         Assert.Equal(New Byte() {&HA5, &HFB, &H8D, &H10, &H30, &HAD, 2, 0, &HA9, &HA, &HA9, &HF, &HA9, &HA, &HA9, &HFA,
             1, &HFF, &H34, &H12, &H10, &H30, 1, 2, 0, &H3B, &H81, 0, 0, 0, 0, &H84, &H20, 0, 0, 0, 7, &HDE, &HAD},
             Ram(&H3000, 39))
+        ' Zero, and a fraction whose mantissa starts after leading zero bits
+        Assert.Equal(0, Asm("*=$3100" & vbCrLf & " fltp 0, 0.1", "PRGMEM"))
+        Assert.Equal(New Byte() {0, 0, 0, 0, 0, &H7D, &H4C, &HCC, &HCC, &HCD}, Ram(&H3100, 10))
     End Sub
 
     <Fact>
