@@ -209,8 +209,8 @@ Public Class cLibrary
 
 	''' <summary>
 	''' Returns the procedure name if the statement after the line number is exactly a known name,
-	''' otherwise "". The first quoted section, anything from rem or data on, and the argument list
-	''' are cut off first. "10 myproc (1, 2)" becomes "myproc".
+	''' otherwise "". The first quoted section, anything from a rem or data not preceded by a
+	''' letter on, and the argument list are cut off first. "10 myproc (1, 2)" becomes "myproc".
 	''' </summary>
 	Public Function ScanLineForProcedures(ByVal szLine As String) As String
 
@@ -232,10 +232,10 @@ Public Class cLibrary
 		If nQouteOne > 0 Then szTmp = Left(szTmp, nQouteOne) & Right(szTmp, Len(szTmp) - nQouteTwo)
 
 		nLoc = InStr(szTmp, Chr(114) & Chr(101) & Chr(109), CompareMethod.Text) 'rem
-		If nLoc > 0 Then szTmp = Left(szTmp, nLoc - 1)
+		If nLoc > 0 AndAlso (nLoc = 1 OrElse Not Char.IsLetter(szTmp(nLoc - 2))) Then szTmp = Left(szTmp, nLoc - 1)
 
 		nLoc = InStr(szTmp, Chr(100) & Chr(97) & Chr(116) & Chr(97), CompareMethod.Text) 'data
-		If nLoc > 0 Then szTmp = Left(szTmp, nLoc - 1)
+		If nLoc > 0 AndAlso (nLoc = 1 OrElse Not Char.IsLetter(szTmp(nLoc - 2))) Then szTmp = Left(szTmp, nLoc - 1)
 
 		nLoc = InStr(szTmp, Chr(40), CompareMethod.Text) '(
 		If nLoc > 0 Then szTmp = Left(szTmp, nLoc - 1)
@@ -309,6 +309,10 @@ Public Class cLibrary
 
 						If oProcedure.nParamCount > 0 Then
 							nLoc = InStr(szLine, Chr(40), CompareMethod.Text) '(
+							If nLoc = 0 Then
+								bError = True
+								Return ""
+							End If
 							szLine = Right(szLine, szLine.Length - nLoc)
 							If szLine.EndsWith(Chr(41)) = True Then 
 								szLine = Left(szLine, Len(szLine) - 1)
@@ -523,16 +527,16 @@ HasParams:
 							End If
 						End If
 					Else
+						' Hex such as "0x1F" is turned into decimal. Any other expression is
+						' poked as written and evaluated by BASIC.
+						If InStr(szParam, Chr(48) & Chr(120), CompareMethod.Text) > 0 Then szParam = Convert0xToValue(szParam)
 						If bUseVarBlockVar = True Then
 							If nIndex = 0 Then
-								szPrgTmp = szPrgTmp & String.Format(" POKE {0},{1}", szVarBlockVar, nValue)
+								szPrgTmp = szPrgTmp & String.Format(" POKE {0},{1}", szVarBlockVar, szParam)
 							Else
-								szPrgTmp = szPrgTmp & String.Format(" : POKE {0}+{1},{2}", szVarBlockVar, nVarBlockVarIndex, nValue)
+								szPrgTmp = szPrgTmp & String.Format(" : POKE {0}+{1},{2}", szVarBlockVar, nVarBlockVarIndex, szParam)
 							End If
 						Else
-							' Hex such as "0x1F" is turned into decimal. Any other expression is
-							' poked as written and evaluated by BASIC.
-							If InStr(szParam, Chr(48) & Chr(120), CompareMethod.Text) > 0 Then szParam = Convert0xToValue(szParam)
 							If nIndex = 0 Then
 								szPrgTmp = szPrgTmp & String.Format(" POKE {0},{1}", nAddressOffset, szParam)
 							Else
@@ -614,6 +618,7 @@ HasParams:
 								bError = True
 							End If
 							nStringVarIndex = nStringVarIndex + szParam.Length
+							nVarBlockVarIndex = nVarBlockVarIndex + szParam.Length
 						Else
 							If nIndex = 0 Then
 								szPrgTmp = szPrgTmp & String.Format(" FOR PM=1 TO LEN({0}) : POKE {1}+PM-1,ASC(MID$({0},PM,1)):NEXT PM", szParam, nAddressOffset, szParam)
@@ -639,6 +644,7 @@ HasParams:
 								bError = True
 							End If
 							nStringVarIndex = nStringVarIndex + szParam.Length
+							nVarBlockVarIndex = nVarBlockVarIndex + szParam.Length
 						Else
 							If nIndex = 0 Then
 								szPrgTmp = szPrgTmp & String.Format(" VB$ = ""{0}"" : FOR PM=1 TO LEN(VB$) : POKE {1}+PM-1,ASC(MID$(VB$,PM,1)):NEXT PM", szParam, nAddressOffset)
@@ -667,19 +673,20 @@ HasParams:
 
 							If bUseVarBlockVar = True Then
 								If nIndex = 0 Then
-									szPrgTmp = szPrgTmp & " POKE " & szVarBlockVar & "+" & nStringVarIndex + 0 & "," & nAddress1
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 1 & "," & nAddress2
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 2 & "," & nAddress3
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 3 & "," & nAddress4
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 4 & "," & nAddress5
+									szPrgTmp = szPrgTmp & " POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 0 & "," & nAddress1
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 1 & "," & nAddress2
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 2 & "," & nAddress3
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 3 & "," & nAddress4
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 4 & "," & nAddress5
 								Else
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 0 & "," & nAddress1
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 1 & "," & nAddress2
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 2 & "," & nAddress3
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 3 & "," & nAddress4
-									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nStringVarIndex + 4 & "," & nAddress5
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 0 & "," & nAddress1
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 1 & "," & nAddress2
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 2 & "," & nAddress3
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 3 & "," & nAddress4
+									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 4 & "," & nAddress5
 								End If
 								nStringVarIndex = nStringVarIndex + 5
+								nVarBlockVarIndex = nVarBlockVarIndex + 5
 							Else
 								If nIndex = 0 Then
 									szPrgTmp = szPrgTmp & " POKE " & nAddressOffset & "," & nAddress1
