@@ -20,7 +20,7 @@ Public Class dlgAddConstant
 
         ' Test for a valid name
         If bOK Then
-            Dim cFirst As Char = Trim(txtConstant.Text.Chars(0))
+            Dim cFirst As Char = Trim(txtConstant.Text).Chars(0)
 
             Select Case cFirst
                 ' Only ASCII letters pass. Digits, underscores and accented letters are rejected.
