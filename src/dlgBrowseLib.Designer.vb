@@ -88,7 +88,7 @@ Partial Class dlgBrowseLib
         'btnHelp
         '
         Me.btnHelp.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.btnHelp.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.btnHelp.DialogResult = System.Windows.Forms.DialogResult.None
         Me.btnHelp.Location = New System.Drawing.Point(149, 3)
         Me.btnHelp.Name = "btnHelp"
         Me.btnHelp.Size = New System.Drawing.Size(65, 23)
@@ -240,7 +240,7 @@ Partial Class dlgBrowseLib
         Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.btnHelp
+        Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(435, 366)
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.GroupBox1)
