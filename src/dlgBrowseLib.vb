@@ -141,7 +141,7 @@ Public Class dlgBrowseLib
         Dim szNodeValue As String
 
         szXMLFile = m_szFilename
-        szXMLFile = Replace(szXMLFile, ".lib", ".xml") ' Replace lib file extension with xml
+        szXMLFile = IO.Path.ChangeExtension(szXMLFile, ".xml") ' Replace lib file extension with xml
 
         If Not IO.File.Exists(szXMLFile) Then
             LoadLibrary = False
@@ -160,6 +160,7 @@ Public Class dlgBrowseLib
         ' and replaced.
         newProcedure = New CProcedure
 
+        Try
         Do While (tmp.Read)
             Select Case tmp.NodeType
                 Case XmlNodeType.EndElement
@@ -175,7 +176,7 @@ Public Class dlgBrowseLib
                     End If
                     If tmp.Name = "base_address" Then
                         ' Addresses are read as decimal text, and a non-numeric value throws from
-                        ' CInt with nothing here to catch it.
+                        ' CInt, so the library is treated as not loaded.
                         m_nStartAddress = CInt(tmp.ReadString())
                     End If
                     If tmp.Name = "param_address" Then
@@ -192,8 +193,16 @@ Public Class dlgBrowseLib
                     End If
             End Select
         Loop
-        tmp.Close()
         LoadLibrary = True
+        Catch ex As XmlException
+            LoadLibrary = False
+        Catch ex As InvalidCastException
+            LoadLibrary = False
+        Catch ex As OverflowException
+            LoadLibrary = False
+        Finally
+            tmp.Close()
+        End Try
     End Function
 
     Private Sub DisplayLibrary()
