@@ -17,9 +17,10 @@ Public Class dlgConfig
     Private bChangedTabStops As Boolean
     Private m_bChangedPrgFont As Boolean
     Private m_bChangedMemFont As Boolean
+    Private ReadOnly m_ehCustomChanged As EventHandler = New EventHandler(AddressOf optCustom_CheckedChanged)
     ''' <summary>
-    ''' This path is set by btnSCodeLoad_Click and saved only when the custom source is checked on
-    ''' OK.
+    ''' This path is loaded from the stored setting in Load, replaced by btnSCodeLoad_Click, and
+    ''' saved only when the custom source is checked on OK.
     ''' </summary>
     Private m_szCustomSource As String
 
@@ -31,7 +32,7 @@ Public Class dlgConfig
         Dim bOKFlag As Boolean = True
 
         ' Val returns 0 for empty or non-numeric text, so such input fails this check.
-        If Val(frmCfgGeneral.txtBuffSize.Text) < 32 Then
+        If Not IsNumeric(frmCfgGeneral.txtBuffSize.Text) OrElse Val(frmCfgGeneral.txtBuffSize.Text) < 32 Then
             MessageBox.Show("Enter a valid buffer size (>= 32)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             bOKFlag = False
         Else
@@ -41,19 +42,23 @@ Public Class dlgConfig
             Dim szEval As String = ""
             Dim iTemp As Integer = 0
             If szTemp.Length <> 0 Then
-                If szTemp.StartsWith("$") Then
-                    ' Replace strips every "$", not only the leading one.
-                    szEval = szTemp.Replace("$", "")
-                    iTemp = Convert.ToInt32(szEval, 16)
-                Else
-                    iTemp = Convert.ToInt32(szTemp, 10)
-                End If
+                Try
+                    If szTemp.StartsWith("$") Then
+                        ' Replace strips every "$", not only the leading one.
+                        szEval = szTemp.Replace("$", "")
+                        iTemp = Convert.ToInt32(szEval, 16)
+                    Else
+                        iTemp = Convert.ToInt32(szTemp, 10)
+                    End If
+                Catch ex As Exception
+                    iTemp = -1
+                End Try
                 ' This is the 16-bit address range: "$FFFF" gives 65535 and passes, while "$10000"
                 ' gives 65536 and fails.
                 If iTemp < 0 Or iTemp > 65535 Then
                     MessageBox.Show("Enter a valid code base (0-65000)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     bOKFlag = False
-                ElseIf Val(frmCfgEmuCtrl.txtDelay.Text) < 0 Or Val(frmCfgEmuCtrl.txtDelay.Text) > 30 Then
+                ElseIf Not IsNumeric(frmCfgEmuCtrl.txtDelay.Text) OrElse Val(frmCfgEmuCtrl.txtDelay.Text) < 0 Or Val(frmCfgEmuCtrl.txtDelay.Text) > 30 Then
                     MessageBox.Show("Enter a valid delay time (0-30)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     bOKFlag = False
                 ElseIf InStr(1, frmCfgEmuCtrl.txtEmuParams.Text, "%prg") = 0 Then
@@ -68,11 +73,11 @@ Public Class dlgConfig
                 ElseIf frmCfgLibrary.chkUseVarBlock.Checked = True AndAlso Len(Trim(frmCfgLibrary.txtVarBlockVar.Text)) = 0 Then
                     MessageBox.Show("Enter a valid Variable Block variable name", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     bOKFlag = False
-                ElseIf Val(frmCfgLibrary.txtTerminator.Text) < 0 Or Val(frmCfgLibrary.txtTerminator.Text) > 255 Then
+                ElseIf Not IsNumeric(frmCfgLibrary.txtTerminator.Text) OrElse Val(frmCfgLibrary.txtTerminator.Text) < 0 Or Val(frmCfgLibrary.txtTerminator.Text) > 255 Then
                     MessageBox.Show("Enter a valid String Terminator byte value (0-255)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     bOKFlag = False
 
-                ElseIf Val(frmCfgAssembler.txtTabStop.Text) < 1 Or Val(frmCfgAssembler.txtTabStop.Text) > 50 Then
+                ElseIf Not IsNumeric(frmCfgAssembler.txtTabStop.Text) OrElse Val(frmCfgAssembler.txtTabStop.Text) < 1 Or Val(frmCfgAssembler.txtTabStop.Text) > 50 Then
                     MessageBox.Show("Enter a valid Tab Stop Position (1-50)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                     bOKFlag = False
                 Else
@@ -189,7 +194,7 @@ Public Class dlgConfig
             SaveScreenCodes()
             If frmCfgScreenCodes.optTOK64.Checked Then My.Settings.cfgScreenCodeSource = 0
             If frmCfgScreenCodes.optBasText.Checked Then My.Settings.cfgScreenCodeSource = 1
-            ' m_szCustomSource holds only a file picked with the Load button during this session.
+            ' m_szCustomSource holds the stored file unless the Load button picked another one.
             If frmCfgScreenCodes.optCustom.Checked Then
                 My.Settings.cfgScreenCodeSource = 2
                 My.Settings.cfgScreenCodeSourceFile = m_szCustomSource
@@ -238,6 +243,7 @@ Public Class dlgConfig
         End With
         With frmCfgCodeGen
             RemoveHandler .optCustom.Click, AddressOf optCustom_Click
+            RemoveHandler .optCustom.CheckedChanged, m_ehCustomChanged
         End With
         With frmCfgGeneral
             RemoveHandler .btnMemFont.Click, AddressOf btnMem_Font_Click
@@ -358,7 +364,7 @@ Public Class dlgConfig
 
             ' optCustom_CheckedChanged takes no parameters, so it is attached through a relaxed
             ' delegate.
-            AddHandler .optCustom.CheckedChanged, AddressOf optCustom_CheckedChanged
+            AddHandler .optCustom.CheckedChanged, m_ehCustomChanged
         End With
 
         With frmCfgGeneral
@@ -418,6 +424,7 @@ Public Class dlgConfig
             End If
             ' The Load button is enabled only for source 2, the custom file.
             .btnLoad.Enabled = False
+            m_szCustomSource = My.Settings.cfgScreenCodeSourceFile
             Select Case My.Settings.cfgScreenCodeSource
                 Case 0
                     .optTOK64.Checked = True
@@ -697,9 +704,11 @@ Public Class dlgConfig
 
         With frmConstants.dgConstants
             For iVal = 0 To .Rows.Count - 1
-                My.Settings.cfgCstNames.Add(CStr(.Rows(iVal).Cells(0).Value))
-                My.Settings.cfgCstValues.Add(CStr(.Rows(iVal).Cells(1).Value))
-                My.Settings.cfgCstDescription.Add(CStr(.Rows(iVal).Cells(2).Value))
+                If Not .Rows(iVal).IsNewRow Then
+                    My.Settings.cfgCstNames.Add(CStr(.Rows(iVal).Cells(0).Value))
+                    My.Settings.cfgCstValues.Add(CStr(.Rows(iVal).Cells(1).Value))
+                    My.Settings.cfgCstDescription.Add(CStr(.Rows(iVal).Cells(2).Value))
+                End If
             Next iVal
         End With
 
@@ -721,12 +730,14 @@ Public Class dlgConfig
 
         With frmCfgTools.dgTools
             For iTool = 0 To .Rows.Count - 1
-                My.Settings.cfgTools.Add(CStr(.Rows(iTool).Cells(0).Value))
-                My.Settings.cfgExes.Add(CStr(.Rows(iTool).Cells(1).Value))
-                If Trim(CStr(.Rows(iTool).Cells(2).Value)) = "" Then
-                    My.Settings.cfgParams.Add("<NULL>")
-                Else
-                    My.Settings.cfgParams.Add(CStr(.Rows(iTool).Cells(2).Value))
+                If Not .Rows(iTool).IsNewRow Then
+                    My.Settings.cfgTools.Add(CStr(.Rows(iTool).Cells(0).Value))
+                    My.Settings.cfgExes.Add(CStr(.Rows(iTool).Cells(1).Value))
+                    If Trim(CStr(.Rows(iTool).Cells(2).Value)) = "" Then
+                        My.Settings.cfgParams.Add("<NULL>")
+                    Else
+                        My.Settings.cfgParams.Add(CStr(.Rows(iTool).Cells(2).Value))
+                    End If
                 End If
             Next iTool
         End With
