@@ -49,5 +49,7 @@ Public Class dlgConfirmFileType
         Dim sicon = New Icon(SystemIcons.Exclamation(), 40, 40)
         Dim imgExclamation = sicon.ToBitmap()
         e.Graphics.DrawImage(imgExclamation, New Point(20, 20))
+        imgExclamation.Dispose()
+        sicon.Dispose()
     End Sub
 End Class
