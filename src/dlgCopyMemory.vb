@@ -37,7 +37,7 @@ Public Class dlgCopyMemory
         MessageBox.Show("Enter a valid start address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
       ' A leading "$" marks hex, e.g. "$1000" gives 4096 and "$FFFF" gives 65535; anything else is
       ' read as decimal.
@@ -53,14 +53,14 @@ Public Class dlgCopyMemory
         MessageBox.Show("Enter a valid start address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
 
       If (sEndAddr = "") Then
         MessageBox.Show("Enter a valid end address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
       If (sEndAddr(0) = "$") Then
         sEndAddr = Microsoft.VisualBasic.Right(sEndAddr, sEndAddr.Length - 1)
@@ -72,14 +72,14 @@ Public Class dlgCopyMemory
         MessageBox.Show("Enter a valid end address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
 
       If (sDescAddr = "") Then
         MessageBox.Show("Enter a valid destination address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
       If (sDescAddr(0) = "$") Then
         sDescAddr = Microsoft.VisualBasic.Right(sDescAddr, sDescAddr.Length - 1)
@@ -92,20 +92,20 @@ Public Class dlgCopyMemory
         MessageBox.Show("Enter a valid destination address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
       ' Equal start and end pass, giving a one-byte block.
       If (nEndAddr < nStartAddr) Then
         MessageBox.Show("Start address must be before the end address.", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
-      If (nDestAddr > nStartAddr And nDestAddr < nEndAddr) Then
+      If (nDestAddr > nStartAddr And nDestAddr <= nEndAddr) Then
         MessageBox.Show("The destination address cannot be in the start/end address block.", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
-        Exit Try
+        Return
       End If
     Catch ex0 As InvalidCastException
       bErr = False
@@ -116,6 +116,8 @@ Public Class dlgCopyMemory
     Catch ex3 As FormatException
       bErr = False
     Catch ex4 As OverflowException
+      bErr = False
+    Catch ex5 As ArgumentException
       bErr = False
     End Try
 
