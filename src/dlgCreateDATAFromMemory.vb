@@ -100,6 +100,8 @@ Public Class dlgCreateDATAFromMemory
             bError = False
         Catch ex As OverflowException
             bError = False
+        Catch ex As ArgumentException
+            bError = False
         End Try
 ' Reached by GoTo, by Exit Try, or after the Catch blocks, so fields are copied only when bError
 ' stayed True.
