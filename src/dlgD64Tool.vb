@@ -45,7 +45,7 @@ Public Class dlgD64Tool
                 Me.btnAddFile.Enabled = True
 
             Else
-                MessageBox.Show("Can''t find requested Disk Image.", My.Settings.cfgAppName, _
+                MessageBox.Show("Can't find requested Disk Image.", My.Settings.cfgAppName, _
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End If
@@ -98,6 +98,7 @@ Public Class dlgD64Tool
             ' Create our new disk image.
             Dim fs As New FileStream(dlgNewD64.m_szFileName, FileMode.Create, FileAccess.Write)
             Dim bw As New BinaryWriter(fs)
+            Try
 
             ' Writes 91392 zero bytes, so the rows that follow start at offset 91392. The loops
             ' below write in sequence with no seeking, so reordering or resizing any row shifts
@@ -183,8 +184,10 @@ Public Class dlgD64Tool
             Next
 
 
-            bw.Close()
-            fs.Close()
+            Finally
+                bw.Close()
+                fs.Close()
+            End Try
         End If
 
     End Sub
@@ -203,7 +206,7 @@ Public Class dlgD64Tool
             If My.Computer.FileSystem.FileExists(szFile) Then
 
             Else
-                MessageBox.Show("Can''t find requested Disk Image.", My.Settings.cfgAppName, _
+                MessageBox.Show("Can't find requested Disk Image.", My.Settings.cfgAppName, _
                         MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
         End If
