@@ -48,16 +48,16 @@ Public Class dlgGetCharData
     Dim bOK As Boolean = True
 
     ' validate input
-    If optStart.Checked And (Val(txtLineNo.Text) < 0) Or (Val(txtLineNo.Text) > 65000) Then
+    If optStart.Checked And ((Val(txtLineNo.Text) < 0) Or (Val(txtLineNo.Text) > 65000)) Then
       MessageBox.Show("Enter a valid start line number (0-65000)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
       bOK = False
     End If
-    If optStoreAt.Checked And (Val(txtChar.Text) < 0) Or (Val(txtChar.Text) > 127) Then
+    If optStoreAt.Checked And ((Val(txtChar.Text) < 0) Or (Val(txtChar.Text) > 511)) Then
       MessageBox.Show("Enter a valid character number (0-511)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
       bOK = False
     End If
 
-    If optGetThisLot.Checked And (Val(txtGet.Text) < 0) Or (Val(txtGet.Text) > 127) Then
+    If optGetThisLot.Checked And ((Val(txtGet.Text) < 0) Or (Val(txtGet.Text) > 511)) Then
       MessageBox.Show("Enter a valid character range (0-511)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
       bOK = False
     End If
