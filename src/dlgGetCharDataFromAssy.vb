@@ -51,11 +51,11 @@ Public Class dlgGetCharDataFromAssy
         Dim bIsOK As Boolean = True
         ' Val reads only the leading number, so "12abc" gives 12 and empty or non-numeric text
         ' gives 0, which passes this check.
-        If (optStoreAt.Checked And (Val(txtChar.Text) < 0 Or Val(txtChar.Text) > 127)) Then
+        If (optStoreAt.Checked And (Val(txtChar.Text) < 0 Or Val(txtChar.Text) > 511)) Then
             MessageBox.Show("Enter a valid character number (0-511)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             bIsOK = False
         End If
-        If (optGetThisLot.Checked And (Val(txtGet.Text) < 0 Or Val(txtGet.Text) > 127)) Then
+        If (optGetThisLot.Checked And (Val(txtGet.Text) < 0 Or Val(txtGet.Text) > 511)) Then
             MessageBox.Show("Enter a valid character range (0-511)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             bIsOK = False
         End If
