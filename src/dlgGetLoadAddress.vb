@@ -11,7 +11,7 @@ Public Class dlgGetLoadAddress
             If szTmp = "" Then
                 MessageBox.Show("Enter a valid load start address (0-65535)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bLoadAddrOk = False
-                Exit Try
+                Return
             End If
             ' if the '$' char, convert from hex
             If szTmp(0) = "$" Then
@@ -26,7 +26,7 @@ Public Class dlgGetLoadAddress
             If nAddr < 0 Or nAddr > 65535 Then
                 MessageBox.Show("Enter a valid block start address (0-65535)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bLoadAddrOk = False
-                Exit Try
+                Return
             End If
         Catch ex As InvalidCastException
             bLoadAddrOk = False
@@ -35,6 +35,8 @@ Public Class dlgGetLoadAddress
         Catch ex As System.ArgumentOutOfRangeException
             bLoadAddrOk = False
         Catch ex As System.FormatException
+            bLoadAddrOk = False
+        Catch ex As System.ArgumentException
             bLoadAddrOk = False
         Catch ex As System.OverflowException
             bLoadAddrOk = False
