@@ -65,17 +65,17 @@ Public Class dlgGetSpriteData
 
             ' Val reads leading digits and returns 0 for empty or non-numeric text, so "12abc"
             ' passes as 12 and a blank box passes as 0.
-            If optStart.Checked And Val(txtLineNo.Text) < 0 Or Val(txtLineNo.Text) > 65000 Then
+            If optStart.Checked And (Val(txtLineNo.Text) < 0 Or Val(txtLineNo.Text) > 65000) Then
                 MessageBox.Show("Enter a valid start line number (0-65000)", .cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bOK = False
             End If
 
-            If optStoreAt.Checked And Val(txtSprite.Text) < 0 Or Val(txtSprite.Text) > 127 Then
+            If optStoreAt.Checked And (Val(txtSprite.Text) < 0 Or Val(txtSprite.Text) > 127) Then
                 MessageBox.Show("Enter a valid sprite number (0-127)", .cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bOK = False
             End If
 
-            If optGetThisLot.Checked And Val(txtGet.Text) < 0 Or Val(txtGet.Text) > 127 Then
+            If optGetThisLot.Checked And (Val(txtGet.Text) < 0 Or Val(txtGet.Text) > 127) Then
                 MessageBox.Show("Enter a valid sprite range (0-127)", .cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bOK = False
             End If
