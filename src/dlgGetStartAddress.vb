@@ -15,7 +15,6 @@ Public Class dlgGetStartAddress
         Try
             strAddr = Trim(txtLoadAddress.Text)
             If strAddr = "" Then
-                MessageBox.Show("Enter a valid program start address ($0-$FFFF)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 IsOK = False
                 Exit Try
             End If
@@ -33,7 +32,6 @@ Public Class dlgGetStartAddress
 
             ' This catches negative decimal input such as "-1" and hex that wrapped below zero.
             If nAddr < 0 Or nAddr > 65535 Then
-                MessageBox.Show("Enter a valid program start address ($0-$FFFF)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 IsOK = False
             End If
         Catch InvEx As InvalidCastException
@@ -45,6 +43,8 @@ Public Class dlgGetStartAddress
         Catch fmt As FormatException
             IsOK = False
         Catch ovrf As OverflowException
+            IsOK = False
+        Catch arg As ArgumentException
             IsOK = False
         End Try
 
