@@ -36,9 +36,8 @@ Public Class dlgNewD64Image
             'GC first 15 chars
 
             If txtDiskName.Text.Length() > 15 Then
-                ' Names longer than 15 characters are cut to 15 and keep their case. Shorter names
-                ' are lowercased.
-                m_szDiskName = Strings.Left(txtDiskName.Text, 15)
+                ' Names longer than 15 characters are cut to 15 and lowercased, like shorter names.
+                m_szDiskName = Strings.Left(txtDiskName.Text, 15).ToLower
             Else
                 m_szDiskName = txtDiskName.Text.ToLower
             End If
@@ -53,7 +52,12 @@ Public Class dlgNewD64Image
             Else
                 ' The text is parsed as hexadecimal, so it must be one or two hex digits. The
                 ' two-character limit keeps the value within a Byte, at most "ff" = 255.
-                m_byID = Convert.ToByte(txtID.Text.ToLower, 16)
+                Try
+                    m_byID = Convert.ToByte(txtID.Text.ToLower, 16)
+                Catch ex As Exception
+                    MessageBox.Show("Disk ID is invalid", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    bOK = False
+                End Try
             End If
         End If
 
