@@ -88,6 +88,8 @@ Public Class dlgNewLibrary
             bError = False
         Catch ex As OverflowException
             bError = False
+        Catch ex As ArgumentException
+            bError = False
         End Try
 
 update_values:
@@ -96,7 +98,7 @@ update_values:
             m_nStartAddress = nStartAddress
             m_nVarBlockAddress = nVarblockAddress
             ' Spaces become underscores, as the name tooltip says.
-            m_szName = Replace(txtLibName.Text, " ", "_")
+            m_szName = Replace(szName, " ", "_")
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
