@@ -36,10 +36,12 @@ Public Class dlgNewSnippet
                 ' at the first non-digit. For example, "GOTO !3:X" gives Val("3:") = 3.
                 If nASC < Len(sLine) - 1 Then
                     nLabel = Val(sLine.Chars(nASC) & sLine.Chars(nASC + 1))
-                Else
+                ElseIf nASC < Len(sLine) Then
                     nLabel = Val(sLine.Chars(nASC))
+                Else
+                    nLabel = 0
                 End If
-                If nLabel < 0 Or nLabel > 10 Then
+                If nLabel < 1 Or nLabel > 9 Then
                     MessageBox.Show("Labels must be numbered 1 to 9", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                     bOK = False
                     Exit Sub
