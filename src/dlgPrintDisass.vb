@@ -14,8 +14,8 @@ Public Class dlgPrintDisass
             Dim endAddr As Integer
 
             ' Eight hex digits with the top bit set parse as negative, e.g. "FFFFFFFF" gives -1,
-            ' so the range checks also test below zero. Non-hex text jumps to the empty Catch,
-            ' leaving the dialog open with no message.
+            ' so the range checks also test below zero. Non-hex text jumps to the Catch,
+            ' which shows a message and leaves the dialog open.
             startAddr = Convert.ToInt32(m_szStartAddress, 16)
             endAddr = Convert.ToInt32(m_szEndAddress, 16)
 
@@ -41,6 +41,7 @@ Public Class dlgPrintDisass
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
+            MessageBox.Show("Enter valid hex addresses (0-$FFFF)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
     End Sub
