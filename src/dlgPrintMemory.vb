@@ -13,8 +13,8 @@ Public Class dlgPrintMemory
             Dim startAddr As Integer
             Dim endAddr As Integer
 
-            ' Non-hex text throws into the empty Catch, so the dialog stays open without a
-            ' message. "FFFFFFFF" parses as -1 and fails the range check.
+            ' Non-hex text throws into the Catch, which shows a message and keeps the dialog
+            ' open. "FFFFFFFF" parses as -1 and fails the range check.
             startAddr = Convert.ToInt32(m_szStartAddress, 16)
             endAddr = Convert.ToInt32(m_szEndAddress, 16)
 
@@ -51,6 +51,7 @@ Public Class dlgPrintMemory
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
+            MessageBox.Show("Enter valid hexadecimal Start and End addresses (0-$FFFF)", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
     End Sub
 
