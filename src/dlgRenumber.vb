@@ -29,15 +29,15 @@ Public Class dlgRenumber
         Dim bAllOK As Boolean = True
 
 
-        If IsNumeric(TxtStart.Text) Then
+        If IsNumeric(TxtStart.Text) AndAlso Math.Abs(CDbl(TxtStart.Text)) < Int32.MaxValue Then
             ' IsNumeric accepts decimal text, which CInt rounds to a whole number.
             m_nStartLine = CInt(TxtStart.Text)
         Else
-            ' -1 marks unreadable text so the range check below rejects it.
+            ' -1 marks unreadable or out-of-range text so the range check below rejects it.
             m_nStartLine = -1
         End If
 
-        If IsNumeric(TxtIncrement.Text) Then
+        If IsNumeric(TxtIncrement.Text) AndAlso Math.Abs(CDbl(TxtIncrement.Text)) < Int32.MaxValue Then
             m_nLineInc = CInt(TxtIncrement.Text)
         Else
             m_nLineInc = -1
