@@ -43,7 +43,8 @@ Public Class dlgTidyAssyCode
         If bOK = True Then
             My.Settings.cfgCaseOpts = nCaseOpts
             ' CInt rounds half to even, so "2.5" is stored as 2 and "4.6" as 5.
-            My.Settings.cfgAsyColumnWidth = CInt(Val(txtColWidth.Text))
+            nColWidth = CInt(Val(txtColWidth.Text))
+            My.Settings.cfgAsyColumnWidth = nColWidth
             My.Settings.cfgRemoveBlankLines = bRemoveBlankLines
             My.Settings.Save()
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
