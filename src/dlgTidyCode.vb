@@ -77,9 +77,9 @@ Public Class dlgTidyCode
         Select Case nCaseOpts
             Case 0
                 optNoConvert.Checked = True
-            Case 3
+            Case 2
                 optTextUpper.Checked = True
-            Case 6
+            Case 5
                 optTextLower.Checked = True
         End Select
 
