@@ -51,9 +51,11 @@ Public Class dlgTidyPBASICCode
         End If
 
         If bCanLetGo = True Then
-            ' With indenting off the text is not checked, and Val of non-numeric text gives 0, so
-            ' read ColumnWidth only when IndentCode is True.
-            _nColWidth = CInt(Val(txtIndent.Text))
+            ' With indenting off the text is not checked or read, and ColumnWidth keeps its earlier
+            ' value, so read ColumnWidth only when IndentCode is True.
+            If chkIndentCode.Checked = True Then
+                _nColWidth = CInt(Val(txtIndent.Text))
+            End If
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()
         End If
