@@ -10,7 +10,7 @@ Public Class frmCfgLibrary
 
     Private Sub optVarBlock_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optVarBlock.CheckedChanged
         gbVarBlock.Enabled = True
-        txtTerminator.Enabled = True
+        txtTerminator.Enabled = ChkAddTerminator.Checked
         ChkAddTerminator.Enabled = True
 
     End Sub
