@@ -63,10 +63,11 @@ Partial Public Class FrmMain
                 End If
             End If
             ' The bounds are saved whether or not the close was cancelled above.
-            My.Settings.cfgMainFormX = Location.X
-            My.Settings.cfgMainFormY = Location.Y
-            My.Settings.cfgMainFormWidth = Width
-            My.Settings.cfgMainFormHeight = Height
+            Dim saveBounds As Rectangle = If(WindowState = FormWindowState.Minimized, RestoreBounds, Bounds)
+            My.Settings.cfgMainFormX = saveBounds.X
+            My.Settings.cfgMainFormY = saveBounds.Y
+            My.Settings.cfgMainFormWidth = saveBounds.Width
+            My.Settings.cfgMainFormHeight = saveBounds.Height
             My.Settings.Save()
         End If
 
@@ -122,7 +123,7 @@ Partial Public Class FrmMain
     End Sub
     Private Sub SearchToolStripMenuItem_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
         Dim navigatorOption As HelpNavigator = HelpNavigator.TableOfContents
-        navigatorOption = HelpNavigator.TableOfContents
+        navigatorOption = HelpNavigator.Find
         Help.ShowHelp(Me, "VIC20PrgGen.chm", navigatorOption)
         Dim helpProvider1 As HelpProvider = New HelpProvider()
         helpProvider1.HelpNamespace = System.IO.Path.GetFullPath(("VIC20PrgGen.chm"))
