@@ -92,6 +92,9 @@ Partial Public Class frmProgram
             szError = "Line numbers are not sequential or invalid. Line " & CStr(nCheck * -1)
             FrmMain.oTrace.TraceError(szError)
             FrmMain.oTrace.Trace("Generation finished with error(s)")
+            FrmMain.ToolStripStatusLabel1.Visible = False
+            FrmMain.ToolStripProgressBar1.Visible = False
+            Me.Cursor = Cursors.Arrow
             txtProgram.SelectionLength = 0
             Exit Sub
         End If
@@ -106,7 +109,7 @@ Partial Public Class frmProgram
             nMax = i - 1
         End If
         FrmMain.ToolStripProgressBar1.Minimum = 0
-        FrmMain.ToolStripProgressBar1.Maximum = nMax
+        FrmMain.ToolStripProgressBar1.Maximum = Math.Max(nMax, 0)
         FrmMain.ToolStripProgressBar1.Step = 1
 
         oVICPrg.m_oBasic.LoadScreenCodes()
@@ -159,6 +162,7 @@ Partial Public Class frmProgram
                 FrmMain.ToolStripStatusLabel1.Visible = False
                 FrmMain.ToolStripProgressBar1.Visible = False
                 FrmMain.oTrace.Trace("Generation finished with error(s)")
+                Me.Cursor = Cursors.Arrow
                 Exit Sub
             End If
         Else
@@ -357,6 +361,8 @@ FINISH:
                     End If
                 End If
             Catch ex As Exception
+                MessageBox.Show("Export failed. " & ex.Message, _
+                                My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             End Try
         End If
         RestoreSelection(True)
