@@ -82,6 +82,9 @@ Partial Public Class frmProgram
 			FrmMain.oTrace.TraceError(szMsg)
 			FrmMain.oTrace.Trace("Generation finished with error(s)")
 			Me.txtProgram.SelectionLength = 0
+			FrmMain.ToolStripStatusLabel1.Visible = False
+			FrmMain.ToolStripProgressBar1.Visible = False
+			Me.Cursor = Cursors.Arrow
 			Exit Sub
 		End If
 
@@ -99,7 +102,7 @@ Partial Public Class frmProgram
 		End If
 
 		FrmMain.ToolStripProgressBar1.Minimum = 0
-		FrmMain.ToolStripProgressBar1.Maximum = nTotalLines
+		FrmMain.ToolStripProgressBar1.Maximum = Math.Max(nTotalLines, 0)
 		FrmMain.ToolStripProgressBar1.Step = 1
 		oBasic.m_oBasic.LoadScreenCodes()
 
@@ -606,6 +609,7 @@ Partial Public Class frmProgram
 
 			If szBin = "---" And szOct = "---" And szHex = "---" And szDec = "---" Then
 				ToolTip1.RemoveAll()
+				m_szLastToolTip = ""
 				Exit Sub
 			End If
 
@@ -621,6 +625,7 @@ Partial Public Class frmProgram
 
 		Catch ex As ArgumentException
 		Catch ex As FormatException
+		Catch ex As OverflowException
 		Finally
 		End Try
 
@@ -683,6 +688,7 @@ Partial Public Class frmProgram
 				aszLines = txtProgram.Lines()
 				szVal = ""
 				szVar = ""
+				SyncLock cVars
 				cVars.Clear()
 				For j = 0 To aszLines.GetUpperBound(0)
 					' Remove spaces and comments from lines
@@ -721,6 +727,7 @@ Partial Public Class frmProgram
 						End If
 					End If
 				Next
+				End SyncLock
 				szReply = String.Format("Finished. Found {0} variables", cVars.Count)
 				Trace.WriteLine(szReply)
 				' Rescans every five seconds. Cancellation is checked only at the top of the loop,
@@ -737,6 +744,7 @@ Partial Public Class frmProgram
 
 		FindVariableValue = False
 
+		SyncLock cVars
 		For Each cVar In cVars
 			' Matching is case-insensitive under Option Compare Text. With duplicate definitions,
 			' the first one scanned wins.
@@ -745,6 +753,7 @@ Partial Public Class frmProgram
 				Return True
 			End If
 		Next
+		End SyncLock
 		Return False
 
 	End Function
