@@ -279,8 +279,8 @@ Partial Public Class frmProgram
                 szNewLine = szNewLine.Replace(vbTab, "")
                 szDelims = szNewLine.Split("=")
                 ' If the only "=" was inside the comment, removing the comment leaves a single
-                ' part. The original line, comment included, is then returned with CRLF appended.
-                If szDelims.GetUpperBound(0) < 1 Then Return szCleanLine + vbCrLf
+                ' part. The original line, comment included, is then returned as it was.
+                If szDelims.GetUpperBound(0) < 1 Then Return szCleanLine
                 If szComment = "" Then
                     szNewLine = Trim(szDelims(0)) + vbTab + "= " + Trim(szDelims(1))
                 Else
