@@ -47,6 +47,11 @@ Public Class frmPzle
     End Sub
 
     Public Sub InitBmps()
+        If bmpGrid IsNot Nothing Then bmpGrid.Dispose()
+        If bmpSolvedGrid IsNot Nothing Then bmpSolvedGrid.Dispose()
+        For Each bmpOld As Bitmap In bmpTile
+            If bmpOld IsNot Nothing Then bmpOld.Dispose()
+        Next
         bmpGrid = New Bitmap(My.Resources.v20pzlmixed)
         bmpSolvedGrid = New Bitmap(My.Resources.v20pzlsolved)
         ' Tile k is cut from row k \ 4, column k Mod 4, 32 pixels square, so grid values index
