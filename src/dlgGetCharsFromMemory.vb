@@ -117,6 +117,8 @@ Public Class dlgGetCharsFromMemory
             bOK = False
         Catch exOverflow As OverflowException
             bOK = False
+        Catch exArgument As ArgumentException
+            bOK = False
         End Try
 
 

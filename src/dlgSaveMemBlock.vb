@@ -92,6 +92,8 @@ Public Class dlgSaveMemBlock
             bError = False
         Catch exc As System.OverflowException
             bError = False
+        Catch exc As System.ArgumentException
+            bError = False
         End Try
 
 

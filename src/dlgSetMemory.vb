@@ -28,7 +28,7 @@ Public Class dlgSetMemory
                 MessageBox.Show("Enter a valid start address (0-65535)", My.Settings.cfgAppName, _
                 MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             ElseIf sAddr(0) = "$" Then
                 ' Strip the "$" prefix so the rest is read as hex. For example "$1000" gives 4096.
                 sAddr = Microsoft.VisualBasic.Right(sAddr, sAddr.Length - 1)
@@ -44,14 +44,14 @@ Public Class dlgSetMemory
                 MessageBox.Show("Enter a valid start address (0-65535)", My.Settings.cfgAppName, _
                  MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             End If
 
             If sEndAddr = "" Then
                 MessageBox.Show("Enter a valid end address (0-65535)", My.Settings.cfgAppName, _
                 MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             ElseIf sEndAddr(0) = "$" Then
                 sEndAddr = Microsoft.VisualBasic.Right(sEndAddr, sEndAddr.Length - 1)
                 nEndAddr = Convert.ToInt32(sEndAddr, 16)
@@ -64,14 +64,14 @@ Public Class dlgSetMemory
                 MessageBox.Show("Enter a valid end address (0-65535)", My.Settings.cfgAppName, _
                  MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             End If
 
             If sValue = "" Then
                 MessageBox.Show("Enter a valid 'Set' value (0-255)", My.Settings.cfgAppName, _
                 MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             ElseIf sValue(0) = "$" Then
                 sValue = Microsoft.VisualBasic.Right(sValue, sValue.Length - 1)
                 nValue = Convert.ToInt32(sValue, 16)
@@ -84,7 +84,7 @@ Public Class dlgSetMemory
                 MessageBox.Show("Enter a valid 'Set' value (0-255)", My.Settings.cfgAppName, _
                  MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             End If
 
             ' Equal addresses pass, so a block of a single byte is allowed.
@@ -92,7 +92,7 @@ Public Class dlgSetMemory
                 MessageBox.Show("Start address must be before the end address.", My.Settings.cfgAppName, _
                  MessageBoxButtons.OK, MessageBoxIcon.Information)
                 bGood = False
-                Exit Try
+                Return
             End If
 
         Catch ex As InvalidCastException
@@ -106,6 +106,8 @@ Public Class dlgSetMemory
         Catch ex As FormatException
             bGood = False
         Catch ex As OverflowException
+            bGood = False
+        Catch ex As ArgumentException
             bGood = False
         End Try
 Exit_Proc:
