@@ -550,7 +550,7 @@ NextChar:
 
             Else
 
-                MessageBox.Show("Can''t find requested file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("Can't find requested file.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
 

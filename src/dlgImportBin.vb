@@ -31,7 +31,7 @@ Public Class dlgImportBin
         ' m_nFileSize must be set before the dialog is shown. At least one byte must remain: a
         ' 100-byte file allows skips 0 to 99, and with a size of 0 no entry passes.
         If (Val(txtSkip.Text) >= m_nFileSize) Then
-            MessageBox.Show("You can''t skip more bytes than the file size.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("You can't skip more bytes than the file size.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
             bValid = False
         End If
         If (bValid = True) Then

@@ -671,7 +671,7 @@ Partial Public Class frmProgram
                     'Bail if run.
                     Exit For
                 Else
-                    szError = "Can''t find requested tool." & vbCrLf & Chr(34) & szExe & Chr(34)
+                    szError = "Can't find requested tool." & vbCrLf & Chr(34) & szExe & Chr(34)
                     MessageBox.Show(szError, My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End If
             End If
