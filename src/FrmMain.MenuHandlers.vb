@@ -111,29 +111,23 @@ Partial Public Class FrmMain
 
 
     Private Sub ContentsToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContentsToolStripMenuItem.Click
-        Dim navigatorOption As HelpNavigator = HelpNavigator.TableOfContents
-        navigatorOption = HelpNavigator.TableOfContents
         ' A bare file name is looked up relative to the current working directory, not the program
         ' folder.
-        Help.ShowHelp(Me, "VIC20PrgGen.chm", navigatorOption)
+        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNavigator.TableOfContents)
         Dim helpProvider1 As HelpProvider = New HelpProvider()
         ' GetFullPath also resolves against the current working directory.
-        helpProvider1.HelpNamespace = System.IO.Path.GetFullPath(("VIC20PrgGen.chm"))
+        helpProvider1.HelpNamespace = System.IO.Path.GetFullPath("VIC20PrgGen.chm")
         helpProvider1.SetHelpNavigator(Me, HelpNavigator.TableOfContents)
     End Sub
     Private Sub SearchToolStripMenuItem_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchToolStripMenuItem.Click
-        Dim navigatorOption As HelpNavigator = HelpNavigator.TableOfContents
-        navigatorOption = HelpNavigator.Find
-        Help.ShowHelp(Me, "VIC20PrgGen.chm", navigatorOption)
+        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNavigator.Find)
         Dim helpProvider1 As HelpProvider = New HelpProvider()
-        helpProvider1.HelpNamespace = System.IO.Path.GetFullPath(("VIC20PrgGen.chm"))
+        helpProvider1.HelpNamespace = System.IO.Path.GetFullPath("VIC20PrgGen.chm")
         helpProvider1.SetHelpNavigator(Me, HelpNavigator.Find)
     End Sub
     Private Sub MemoryMapToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MemoryMapToolStripMenuItem.Click
-        Dim navigatorOption As HelpNavigator = HelpNavigator.TableOfContents
-        navigatorOption = HelpNavigator.KeywordIndex
         ' KeywordIndex with a keyword opens the help index at the "Memory Map" entry.
-        Help.ShowHelp(Me, "VIC20PrgGen.chm", navigatorOption, "Memory Map")
+        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNavigator.KeywordIndex, "Memory Map")
     End Sub
     Private Sub HomepageToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HomepageToolStripMenuItem.Click
 

@@ -53,11 +53,8 @@ Public Class dlgBrowseLib
         Me.Close()
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        Dim HelpPage As HelpNavigator = HelpNavigator.TableOfContents
-        HelpPage = HelpNavigator.KeywordIndex
-
-        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpPage, "open")
+    Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
+        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNavigator.KeywordIndex, "open")
     End Sub
 
     Private Sub dlgBrowseLib_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -1127,9 +1127,7 @@ Public Class dlgCharEdit
     ''' Opens the help file's keyword index at the "Character" entry.
     ''' </summary>
     Private Sub btnHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnHelp.Click
-        Dim styleHelpNav As HelpNavigator = HelpNavigator.TableOfContents
-        styleHelpNav = HelpNavigator.KeywordIndex
-        Help.ShowHelp(Me, "VIC20PrgGen.chm", styleHelpNav, "Character")
+        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNavigator.KeywordIndex, "Character")
     End Sub
 
     ''' <summary>

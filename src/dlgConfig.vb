@@ -912,11 +912,7 @@ Public Class dlgConfig
     End Sub
 
     Private Sub btnHelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnHelp.Click
-        Dim HelpNav As HelpNavigator
-
-        HelpNav = HelpNavigator.TableOfContents
-        HelpNav = HelpNavigator.KeywordIndex
-        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNav, "General")
+        Help.ShowHelp(Me, "VIC20PrgGen.chm", HelpNavigator.KeywordIndex, "General")
 
     End Sub
 
