@@ -107,7 +107,7 @@ Public Class dlgGetCharDataFromAssy
         m_bUseGetThisManyChars = False
     End Sub
 
-    Private Sub dlgGetCharData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dlgGetCharDataFromAssy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting Checked raises the CheckedChanged handlers, which enable the text boxes and set
         ' the flags.
         optStart.Checked = True

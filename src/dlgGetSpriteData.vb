@@ -139,7 +139,7 @@ Public Class dlgGetSpriteData
         m_bUseGetThisManySprites = False
     End Sub
 
-    Private Sub dlgGetCharData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub dlgGetSpriteData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         'Default to:
         '--Start from line number

@@ -112,7 +112,7 @@ Public Class dlgGetSpriteDataFromAssy
         m_bUseGetThisManySprites = False
     End Sub
 
-    Private Sub dlgGetCharData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dlgGetSpriteDataFromAssy_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' These run the CheckedChanged handlers while the text boxes are still empty. OK re-reads
         ' the text, replacing the values the handlers copied.
         optStart.Checked = True

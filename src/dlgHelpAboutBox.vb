@@ -8,7 +8,7 @@ Imports System.Threading
 
 Partial Public NotInheritable Class dlgHelpAboutBox
 
-    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub dlgHelpAboutBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set the title of the form.
         Dim applicationTitle As String
         ' An empty Title falls back to the assembly file name.

@@ -61,7 +61,7 @@ Public Class dlgTidyAssyCode
     ''' Fields are loaded before the controls are set, so the CheckedChanged handlers fired below
     ''' write back the same values.
     ''' </summary>
-    Private Sub dlgTidyCode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub dlgTidyAssyCode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         nColWidth = My.Settings.cfgAsyColumnWidth
         bRemoveBlankLines = My.Settings.cfgRemoveBlankLines
         nCaseOpts = My.Settings.cfgCaseOpts

@@ -11,7 +11,7 @@ Public Class frmDisAss
         txtPreview.ForeColor = My.Settings.cfgMemFontColour
     End Sub
 
-    Private Sub frmPreview_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDisAss_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         txtPreview.Text = vbCrLf
         ' Load reads m_szBuffer once, so set it before showing the form.
         txtPreview.Text += m_szBuffer

@@ -17,7 +17,7 @@ Public Class frmPzle
     Dim grid(gridSize - 1) As Integer
     Dim bSolved As Boolean
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPzle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
         For i = 0 To gridSize - 1
             grid(i) = i
@@ -94,7 +94,7 @@ Public Class frmPzle
         Next i
     End Sub
 
-    Private Sub Form1_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub frmPzle_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim xNext As Integer
         Dim yNext As Integer
         Dim i As Integer
