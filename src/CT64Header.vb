@@ -97,20 +97,20 @@ Public Class CT64Header
 	'Helper functions
 	
 	'******************************************************
-	'** File - Description: GetUsedEntries
+	'** File - Description: GetMaxEntries
 	'** Comments          :
-	Public Function GetUsedEntries()
+	Public Function GetMaxEntries()
 		' Returns the bytes 34-35 value, the same one shown as Max Files.
-		GetUsedEntries = byMaxFiles(0) Or byMaxFiles(1) << 8
+		GetMaxEntries = byMaxFiles(0) Or byMaxFiles(1) << 8
 	End Function
 	'******************************************************
 	
 	
 	'******************************************************
-	'** File - Description: GetTotalEntries
+	'** File - Description: GetUsedEntries
 	'** Comments          :
-	Public Function GetTotalEntries()
-		GetTotalEntries = byNumFiles(0) Or byNumFiles(1) << 8
+	Public Function GetUsedEntries()
+		GetUsedEntries = byNumFiles(0) Or byNumFiles(1) << 8
 	End Function
 	'******************************************************
 	'******************************************************
@@ -168,19 +168,19 @@ Public Class CT64Header
 		byValue2 = byMaxFiles(1)
 
 		'convert to int
-		nUsed = byValue Or byValue2 << 8
+		nTotal = byValue Or byValue2 << 8
 		' The implicit conversion gives plain decimal text.
-		szUsed = nUsed
+		szTotal = nTotal
 
 		byValue = byNumFiles(0)
 		byValue2 = byNumFiles(1)
 
 		'convert to int
-		nTotal = byValue Or byValue2 << 8
-		szTotal = nTotal
+		nUsed = byValue Or byValue2 << 8
+		szUsed = nUsed
 
 		'create formatted string
-		szInfo = "!--------------------------------------------------" & vbCrLf & "!- " & Format$(Now, "Long Date") & " " & Format$(Now, "Long Time") & vbCrLf & "!- T64 import header information for: " & vbCrLf & "!- " & szFileName & vbCrLf & "!- Title       : " & szTitle & vbCrLf & "!- Description : " & szDescr & vbCrLf & "!- Version     : " & nVer & " (" & szHex & ")" & vbCrLf & "!- Num Files   : " & szTotal & vbCrLf & "!- Max Files   : " & szUsed & vbCrLf & "!--------------------------------------------------"
+		szInfo = "!--------------------------------------------------" & vbCrLf & "!- " & Format$(Now, "Long Date") & " " & Format$(Now, "Long Time") & vbCrLf & "!- T64 import header information for: " & vbCrLf & "!- " & szFileName & vbCrLf & "!- Title       : " & szTitle & vbCrLf & "!- Description : " & szDescr & vbCrLf & "!- Version     : " & nVer & " (" & szHex & ")" & vbCrLf & "!- Num Files   : " & szUsed & vbCrLf & "!- Max Files   : " & szTotal & vbCrLf & "!--------------------------------------------------"
 
 		GetHeaderInfo = szInfo
 	End Function

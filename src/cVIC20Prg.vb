@@ -144,7 +144,7 @@ Public Class CVIC20Prg
                             sFileDetails = oT64Header.GetHeaderInfo(FileName)
                             ' Each record read overwrites sImportInfo, so only the last entry's
                             ' info reaches the header.
-                            For x As Integer = 0 To oT64Header.GetUsedEntries - 1
+                            For x As Integer = 0 To oT64Header.GetMaxEntries - 1
                                 oT64Record.ReadRecord(oBR)
                                 If x = 0 Then nDataStart = BitConverter.ToInt32(oT64Record.byOffset, 0)
                                 sImportInfo = oT64Record.GetRecordInfo
