@@ -462,7 +462,6 @@ HasParams:
 		Dim szVarBlockVar As String = My.Settings.cfgVarBlockVar
 		Dim bUseVarBlockVar As Boolean = My.Settings.cfgUseVarBlockVar
 		Dim nVarBlockVarIndex As Integer = 0
-		Dim nStringVarIndex As Integer = 0
 		Dim bAddTerminator As Boolean = My.Settings.cfgAddTerminator
 		Dim szTermByte As String = My.Settings.cfgTermByte.ToString
 
@@ -617,7 +616,6 @@ HasParams:
 								MessageBox.Show("You cannot pass more than one string using the varblock method.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 								bError = True
 							End If
-							nStringVarIndex = nStringVarIndex + szParam.Length
 							nVarBlockVarIndex = nVarBlockVarIndex + szParam.Length
 						Else
 							If nIndex = 0 Then
@@ -643,7 +641,6 @@ HasParams:
 								MessageBox.Show("You cannot pass more than one string using the varblock method.", My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Error)
 								bError = True
 							End If
-							nStringVarIndex = nStringVarIndex + szParam.Length
 							nVarBlockVarIndex = nVarBlockVarIndex + szParam.Length
 						Else
 							If nIndex = 0 Then
@@ -685,7 +682,6 @@ HasParams:
 									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 3 & "," & nAddress4
 									szPrgTmp = szPrgTmp & " : POKE " & szVarBlockVar & "+" & nVarBlockVarIndex + 4 & "," & nAddress5
 								End If
-								nStringVarIndex = nStringVarIndex + 5
 								nVarBlockVarIndex = nVarBlockVarIndex + 5
 							Else
 								If nIndex = 0 Then
