@@ -14,21 +14,21 @@ Public Class dlgCopyMemory
     ' fields left unchanged.
     Dim bErr As Boolean = True
     Dim nStartAddr, nEndAddr, nDestAddr As Integer
-    Dim sStartAddr, sEndAddr, sDescAddr As String
+    Dim sStartAddr, sEndAddr, sDestAddr As String
 
     nStartAddr = 0
     nEndAddr = 0
     nDestAddr = 0
     sStartAddr = ""
     sEndAddr = ""
-    sDescAddr = ""
+    sDestAddr = ""
 
     '
     'Obtain TextBox text
     '
     sStartAddr = Trim(txtStartAddr.Text)
     sEndAddr = Trim(txtEndAddr.Text)
-    sDescAddr = Trim(txtDestAddr.Text)
+    sDestAddr = Trim(txtDestAddr.Text)
 
     ' Parse errors such as non-digits or an over-long decimal are caught below and only clear
     ' bErr.
@@ -75,18 +75,18 @@ Public Class dlgCopyMemory
         Return
       End If
 
-      If (sDescAddr = "") Then
+      If (sDestAddr = "") Then
         MessageBox.Show("Enter a valid destination address (0-65535)", _
                         My.Settings.cfgAppName, MessageBoxButtons.OK, MessageBoxIcon.Information)
         bErr = False
         Return
       End If
-      If (sDescAddr(0) = "$") Then
-        sDescAddr = Microsoft.VisualBasic.Right(sDescAddr, sDescAddr.Length - 1)
+      If (sDestAddr(0) = "$") Then
+        sDestAddr = Microsoft.VisualBasic.Right(sDestAddr, sDestAddr.Length - 1)
 
-        nDestAddr = Convert.ToInt32(sDescAddr, 16)
+        nDestAddr = Convert.ToInt32(sDestAddr, 16)
       Else
-        nDestAddr = Convert.ToInt32(sDescAddr, 10)
+        nDestAddr = Convert.ToInt32(sDestAddr, 10)
       End If
       If (nDestAddr < 0 Or nDestAddr > 65535) Then
         MessageBox.Show("Enter a valid destination address (0-65535)", _
