@@ -75,11 +75,11 @@ Public Class dlgTidyCode
         chkInsertSpace.Checked = bInsertSpace
         chkRemoveBlankLines.Checked = bRemoveBlankLines
         Select Case nCaseOpts
-            Case 0
+            Case assyCaseOpts.casNormal
                 optNoConvert.Checked = True
-            Case 2
+            Case assyCaseOpts.casTxtUp
                 optTextUpper.Checked = True
-            Case 5
+            Case assyCaseOpts.casTxtLo
                 optTextLower.Checked = True
         End Select
 
@@ -87,32 +87,32 @@ Public Class dlgTidyCode
 
 
     Private Sub optKeyUpper_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        nCaseOpts = 1
+        nCaseOpts = assyCaseOpts.casAllUp
 
     End Sub
 
     Private Sub optKeyTextUpper_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        nCaseOpts = 2
+        nCaseOpts = assyCaseOpts.casTxtUp
     End Sub
 
     Private Sub optTextUpper_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optTextUpper.CheckedChanged
-        nCaseOpts = 2
+        nCaseOpts = assyCaseOpts.casTxtUp
     End Sub
 
     Private Sub optKeyLower_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        nCaseOpts = 4
+        nCaseOpts = assyCaseOpts.casAllLo
     End Sub
 
     Private Sub optKeyTextLower_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        nCaseOpts = 5
+        nCaseOpts = assyCaseOpts.casTxtLo
     End Sub
 
     Private Sub optTextLower_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optTextLower.CheckedChanged
-        nCaseOpts = 5
+        nCaseOpts = assyCaseOpts.casTxtLo
     End Sub
 
     Private Sub chkNoConvert_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optNoConvert.CheckedChanged
-        nCaseOpts = 0
+        nCaseOpts = assyCaseOpts.casNormal
     End Sub
 
     Private Sub chkRemoveBlankLines_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRemoveBlankLines.CheckedChanged
