@@ -97,7 +97,7 @@ Public Class CVIC20Tools
                         End If
                         nPos2 += 1
                         ' Feeding each result back into strLine makes the replacements build up,
-                        ' so the line stored at 84 carries every converted target.
+                        ' so the line stored after the loop carries every converted target.
                         strLine = strNewLine
                     Loop Until nPos2 >= nOnNumbers
                     szSrc(nIdx) = strNewLine
