@@ -101,15 +101,16 @@ Public Class cD64Image
     Public Const DIR_1ST_ENTRY As Integer = &H16600
 
     ''' <summary>
-    ''' This holds 175001 bytes; only the first 174848 (683 sectors of 256) are saved.
+    ''' This holds 197376 bytes, a 40-track image (768 sectors of 256) with its error bytes; only
+    ''' the first 174848 (683 sectors) are saved.
     ''' </summary>
-    Public m_byImage(175000) As Byte
+    Public m_byImage(197375) As Byte
     Private m_szImageName As String
     Public m_szD64ImportFileName As String
     Private oDirEntries As New Collection
     Private oDirEntry As cD64DirEntry
     ''' <summary>
-    ''' This is only ever advanced, by 32 per entry read, and never reset to DIR_1ST_ENTRY.
+    ''' Set to DIR_1ST_ENTRY when an image is read, then advanced by 32 per entry read.
     ''' </summary>
     Public m_lImageIndex As Long = DIR_1ST_ENTRY
     ''' <summary>
@@ -162,8 +163,8 @@ Public Class cD64Image
         cSectorSize = GetSectorsPerTrack(cTrack)
 
         m_lBase = GetBase(cTrack, cSector)
-        ' Files up to 252 bytes go into a single sector, after the two link bytes.
-        If byBuffer.Length <= 252 Then
+        ' Files up to 254 bytes go into a single sector, after the two link bytes.
+        If byBuffer.Length <= 254 Then
             'Place a TS link record to end the links for the current program
             m_byImage(m_lBase + 0) = 0
             m_byImage(m_lBase + 1) = byBuffer.Length + 1
@@ -171,8 +172,9 @@ Public Class cD64Image
             For byPGMData = 0 To byBuffer.Length - 1
                 m_byImage(m_lBase + 2 + byPGMData) = byBuffer(byPGMData)
             Next
-            'Now change the last sector availability
-            m_byImage(91396) = 254
+            'Now mark track 17 sector 0 used: one free sector fewer, and bit 0 of its map cleared
+            m_byImage(91396 + (START_TRACK - 1) * 4) -= 1
+            m_byImage(91397 + (START_TRACK - 1) * 4) = m_byImage(91397 + (START_TRACK - 1) * 4) And &HFE
 
         Else
             'First save the first sector to set the Track and Sector
@@ -201,9 +203,9 @@ Public Class cD64Image
             Dim nCount As Integer = 0
             Dim nSectorCount As Integer
             Dim nSectorLoop As Integer
-            ' CInt rounds to the nearest even number, e.g. 1000 bytes give 748 / 253 = 2.96, so 3
-            ' middle sectors.
-            nSectorCount = CInt(((byBuffer.Length - 252) / 253))
+            ' Full 254-byte sectors between the first and the last, which takes the 1 to 254 bytes
+            ' left, e.g. 1000 bytes give (1000 - 255) \ 254 = 2 middle sectors and 238 in the last.
+            nSectorCount = (byBuffer.Length - 255) \ 254
             For nSectorLoop = 1 To nSectorCount
                 ' Fills at most 254 bytes of the current sector and stops early when the data runs
                 ' out.
@@ -219,8 +221,10 @@ Public Class cD64Image
                 m_cTSRecords.Add(rec)
                 nCount = 0
                 cSector += 1
-                If cSector > cSectorSize Then
-                    cTrack += 1
+                ' Sectors run from 0 to cSectorSize - 1. Track 18 holds the BAM and directory, so the
+                ' chain skips it.
+                If cSector >= cSectorSize Then
+                    cTrack += If(cTrack = 17, 2, 1)
                     cSector = 0
                     cSectorSize = GetSectorsPerTrack(cTrack)
                 End If
@@ -317,8 +321,8 @@ Public Class cD64Image
         End If
 
 
-        ' Block count, stored low byte first; CInt rounds, e.g. 1000 / 254 = 3.94 gives 4.
-        nReported_Size = CInt(byBuffer.Length / 254)
+        ' Block count, stored low byte first: the sectors used, e.g. 600 bytes take 3.
+        nReported_Size = (byBuffer.Length + 253) \ 254
 
         m_byImage(91678) = nReported_Size And &HFF
         m_byImage(91679) = (nReported_Size And &HFF00) >> 8
@@ -552,7 +556,7 @@ Public Class cD64Image
         Dim brPRG As System.IO.BinaryReader
         Dim bReadflag As Boolean
 
-        ' A file longer than m_byImage (175001 bytes) would overrun the array; reading stops at
+        ' A file longer than m_byImage (197376 bytes) would overrun the array; reading stops at
         ' the end of the stream.
         fsPRG = New System.IO.FileStream(szImageName, IO.FileMode.Open, IO.FileAccess.Read)
         brPRG = New System.IO.BinaryReader(fsPRG)
@@ -578,6 +582,8 @@ Public Class cD64Image
         'Directory information begins at $16600 for the files
         bReadflag = True
         nIndex = 0
+        m_lImageIndex = DIR_1ST_ENTRY
+        oDirEntries.Clear()
         Do While bReadflag
 
             'Get a directory entry
@@ -591,6 +597,12 @@ Public Class cD64Image
                     oDirEntries.Add(oDirEntry)
                 End If
                 m_lImageIndex += 32
+                ' After a sector's eighth entry its link (bytes 0 and 1) names the next directory
+                ' sector; track 0 ends the chain.
+                If m_lImageIndex Mod 256 = 0 Then
+                    If m_byImage(m_lImageIndex - 256) = 0 Then Exit Do
+                    m_lImageIndex = GetBase(m_byImage(m_lImageIndex - 256), m_byImage(m_lImageIndex - 255))
+                End If
             End If
             bReadflag = Not oDirEntry.LastEntry
         Loop
@@ -615,6 +627,7 @@ Public Class cD64Image
         Catch ex As System.IO.EndOfStreamException
             bReadflag = False
         End Try
+        brPRG.Close()
 
         'Reads a complete image of the given file and gives the directory
         'of the file.
@@ -625,6 +638,8 @@ Public Class cD64Image
         'Directory information begins at $16600 for the files
         bReadflag = True
         nIndex = 0
+        m_lImageIndex = DIR_1ST_ENTRY
+        oDirEntries.Clear()
         Do While bReadflag
 
             'Get a directory entry
@@ -635,6 +650,12 @@ Public Class cD64Image
                 ' All types are kept here, so GetProgram indices then count every entry.
                 oDirEntries.Add(oDirEntry)
                 m_lImageIndex += 32
+                ' After a sector's eighth entry its link (bytes 0 and 1) names the next directory
+                ' sector; track 0 ends the chain.
+                If m_lImageIndex Mod 256 = 0 Then
+                    If m_byImage(m_lImageIndex - 256) = 0 Then Exit Do
+                    m_lImageIndex = GetBase(m_byImage(m_lImageIndex - 256), m_byImage(m_lImageIndex - 255))
+                End If
             End If
             bReadflag = Not oDirEntry.LastEntry
         Loop

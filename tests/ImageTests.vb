@@ -6,19 +6,24 @@ Public Class ImageTests
 
     <Fact>
     Public Sub D64ImageKeepsAProgramThatComesBackFromItsDirectory()
-        For Each nLength As Integer In {600, 10}
+        For Each nLength As Integer In {600, 10, 253, 1000, 6000}
             D64ImageKeeps(Enumerable.Range(0, nLength).Select(Function(i) CByte(i Mod 251)).ToArray())
         Next
     End Sub
 
-    ' A program of over 252 bytes takes a chain of sectors, a shorter one a single sector. The
-    ' image is read by Import BASIC's dialog, then written over in the same run.
+    ' A program of over 254 bytes takes a chain of sectors, a shorter one a single sector; 6000
+    ' bytes run past track 17. The image, with error bytes after it, is read by Import BASIC's
+    ' dialog, then written over in the same run.
     Private Shared Sub D64ImageKeeps(ByVal byPrg As Byte())
         Dim szImage As String = Path.Combine(Path.GetTempPath(), "imgtest" & byPrg.Length & ".d64")
         Dim oNew As New cD64Image
         oNew.CreateNewImage("TESTDISK", 26)
         oNew.AddFile("HELLO", byPrg)
         oNew.SaveImage(szImage)
+        File.WriteAllBytes(szImage, File.ReadAllBytes(szImage).Concat(New Byte(682) {}).ToArray())
+        ' Free counts of tracks 1, 17 and 18 (BAM and directory), and the block count
+        Dim nSectors As Integer = (byPrg.Length + 253) \ 254
+        Assert.Equal({21, Math.Max(0, 21 - nSectors), &H11, nSectors}, {oNew.m_byImage(91396), oNew.m_byImage(91460), oNew.m_byImage(91464), oNew.m_byImage(91678)})
 
         Dim dlg As New dlgD64Image(szImage)
         Answer(dlg, Sub() dlg.lstD64.SelectedIndex = 0)
@@ -28,6 +33,45 @@ Public Class ImageTests
         Assert.Equal(byPrg, File.ReadAllBytes(My.Settings.cfgD64TempFile))
         oNew.SaveImage(szImage)
         Assert.Equal(174848, New FileInfo(szImage).Length)
+    End Sub
+
+    ' Nine entries, the ninth in sector 18/4 that 18/1 links to, then a second image in the D64
+    ' tool, which is written over after it is read.
+    <Fact>
+    Public Sub D64DirectoryListsEveryEntryOfTheImageOpened()
+        Dim szImage As String = Path.Combine(Path.GetTempPath(), "imgnine.d64")
+        Dim oImage As New cD64Image
+        oImage.CreateNewImage("NINE", 26)
+        oImage.AddFile("PRG0", {1, 2})
+        For i As Integer = 1 To 8
+            Dim nEntry As Long = If(i < 8, cD64Image.DIR_1ST_ENTRY + 32 * i, oImage.GetBase(18, 4))
+            Array.Copy(oImage.m_byImage, cD64Image.DIR_1ST_ENTRY, oImage.m_byImage, nEntry, 32)
+            oImage.m_byImage(nEntry + 8) = Asc(CStr(i))
+        Next
+        oImage.m_byImage(cD64Image.DIR_1ST_ENTRY) = 18 : oImage.m_byImage(cD64Image.DIR_1ST_ENTRY + 1) = 4
+        oImage.SaveImage(szImage)
+        Dim dlg As New dlgD64Image(szImage)
+        Answer(dlg, Sub() dlg.lstD64.SelectedIndex = dlg.lstD64.Items.Count - 1)
+        Assert.Equal(DialogResult.OK, dlg.ShowDialog())
+        Assert.Equal(9, dlg.lstD64.Items.Count)
+        Assert.StartsWith("PRG8", dlg.m_szD64ImportFileName)
+
+        Dim szOther As String = Path.Combine(Path.GetTempPath(), "imgother.d64")
+        oImage.CreateNewImage("OTHER", 26)
+        oImage.AddFile("OTHER", {1, 2})
+        oImage.SaveImage(szOther)
+        Dim dlgTool As New dlgD64Tool
+        dlgTool.Show()
+        Try
+            For Each szFile As String In {szImage, szOther}
+                WhileOpen(Sub() dlgTool.btnOpen.PerformClick(), Sub(f) If f.Text = "Open" Then AnswerSaveAs(f, szFile, "Open"))
+            Next
+            Assert.Equal(1, dlgTool.lstD64.Items.Count)
+            Assert.StartsWith("OTHER", CStr(dlgTool.lstD64.Items(0)))
+            oImage.SaveImage(szOther)
+        Finally
+            dlgTool.Close()
+        End Try
     End Sub
 
     <Fact>

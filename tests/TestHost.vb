@@ -69,10 +69,10 @@ Friend Module TestHost
         End Try
     End Sub
 
-    ' Types szFile into a Save As file dialog and presses its Save button.
-    Friend Sub AnswerSaveAs(ByVal f As Form, ByVal szFile As String)
+    ' Types szFile into a Save As (or Open) file dialog and presses its Save (or Open) button.
+    Friend Sub AnswerSaveAs(ByVal f As Form, ByVal szFile As String, Optional ByVal szButton As String = "Save")
         Descendants(f).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = szFile
-        Descendants(f).OfType(Of Button).First(Function(c) c.Text = "Save").PerformClick()
+        Descendants(f).OfType(Of Button).First(Function(c) c.Text = szButton).PerformClick()
     End Sub
 
     ' The file that Generate and Launch and AUTOPRGFILE write: cfgTempDir\cfgAutoPrg.
