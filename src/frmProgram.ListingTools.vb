@@ -137,9 +137,9 @@ Partial Public Class frmProgram
                 ' Only the first line that starts with the number is considered. If DATA is not
                 ' near its start, the search ends with an error instead of looking further.
                 If InStr(szLines(i), CStr(nLineNumber), CompareMethod.Text) = 1 Then
-                    ' "data" must start within the first five characters, leaving room for the
-                    ' line number and a space. "10 DATA" has it at position 4.
-                    If InStr(szLines(i), "data", CompareMethod.Text) > 0 And InStr(szLines(i), "data", CompareMethod.Text) < 6 Then
+                    ' "data" must start within three characters after the line number, leaving
+                    ' room for a space. "10 DATA" has it at position 4, "1000 DATA" at 6.
+                    If InStr(szLines(i), "data", CompareMethod.Text) > 0 And InStr(szLines(i), "data", CompareMethod.Text) < Len(CStr(nLineNumber)) + 4 Then
                         bFound = True
                         nDataSTMT = i
                         Exit For
@@ -508,12 +508,12 @@ Partial Public Class frmProgram
         txtProgram.Text = ""
         'Loop thru adding the text back.
         For nCount1 = 0 To szLines.GetUpperBound(0)
-            ' Every line, including the last, is written back followed by vbCrLf.
-            txtProgram.Text += szLines(nCount1) + vbCrLf
+            ' Every line but the last is written back followed by vbCrLf.
+            txtProgram.Text += szLines(nCount1) + If(nCount1 < szLines.GetUpperBound(0), vbCrLf, "")
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -581,10 +581,10 @@ Partial Public Class frmProgram
                     ' is taken, not one later in the statement.
                     If nRemIndex > 0 And nRemIndex < 10 Then
                         'Build the new line
-                        If szLine.Chars(nRemIndex + 2) = " " Then
-                            ' nRemIndex + 2 is the 0-based index just past REM. When it holds a
-                            ' space, "REM " is removed, so "10 REM PRINT X" returns to "10 PRINT
-                            ' X".
+                        If Mid(szLine, nRemIndex + 3, 1) = " " Then
+                            ' nRemIndex + 3 is the 1-based position just past REM ("" at the end
+                            ' of the line). When it holds a space, "REM " is removed, so "10 REM
+                            ' PRINT X" returns to "10 PRINT X".
                             szLine = Replace(szLine, "REM ", "", 1, 1, CompareMethod.Text)
                         Else
                             szLine = Replace(szLine, "REM", "", 1, 1, CompareMethod.Text)
@@ -607,11 +607,11 @@ Partial Public Class frmProgram
         txtProgram.Text = ""
         'Loop thru adding the text back.
         For nCount1 = 0 To szLines.GetUpperBound(0)
-            txtProgram.Text += szLines(nCount1) + vbCrLf
+            txtProgram.Text += szLines(nCount1) + If(nCount1 < szLines.GetUpperBound(0), vbCrLf, "")
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -703,6 +703,9 @@ Partial Public Class frmProgram
         'Split the lines up into lines.
         szLines = txtProgram.Lines
         Dim nNumAdded As Integer = 0
+        If Trim(txtProgram.Text) = "" Then
+            Return
+        End If
         For nCount1 = nCount To nSelCount
             'Get the current line.
             szLine = Trim(szLines(nCount1))
@@ -721,11 +724,11 @@ Partial Public Class frmProgram
         txtProgram.Text = ""
         'Loop thru adding the text back.
         For nCount1 = 0 To szLines.GetUpperBound(0)
-            txtProgram.Text += szLines(nCount1) + vbCrLf
+            txtProgram.Text += szLines(nCount1) + If(nCount1 < szLines.GetUpperBound(0), vbCrLf, "")
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -785,11 +788,11 @@ Partial Public Class frmProgram
         txtProgram.Text = ""
         'Loop thru adding the text back.
         For nCount1 = 0 To szLines.GetUpperBound(0)
-            txtProgram.Text += szLines(nCount1) + vbCrLf
+            txtProgram.Text += szLines(nCount1) + If(nCount1 < szLines.GetUpperBound(0), vbCrLf, "")
         Next
         'Put the scroll bar back.
-        If SetScrollPos(txtProgram.Handle, gSBS_HORZ, ScrollPos, True) <> -1 Then
-            PostMessageA(txtProgram.Handle, gWM_HSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
+        If SetScrollPos(txtProgram.Handle, gSBS_VERT, ScrollPos, True) <> -1 Then
+            PostMessageA(txtProgram.Handle, gWM_VSCROLL, gSB_THUMBPOSITION + &H10000 * ScrollPos, 0&)
         Else
             MsgBox("Can't set info (Err: " & Marshal.GetLastWin32Error() & ")")
         End If
@@ -809,10 +812,11 @@ Partial Public Class frmProgram
     End Sub
 
     ''' <summary>
-    ''' Passing True leaves a bare caret at the saved start.
+    ''' Passing True leaves a bare caret at the saved start. A start that uncommenting moved before
+    ''' the text, from a caret ahead of the removed prefix, becomes 0.
     ''' </summary>
     Public Sub RestoreSelection(ByVal bResetLength As Boolean)
-        txtProgram.SelectionStart = m_nSelStart
+        txtProgram.SelectionStart = Math.Max(0, m_nSelStart)
         If bResetLength Then
             txtProgram.SelectionLength = 0
         Else

@@ -16,16 +16,19 @@ Public Class EditorTests
             fAssy.txtProgram.Text = "start LDX #0" & vbCrLf & "  INX"
             fAssy.txtProgram.SelectAll()
             fAssy.ToolStripMenuItemCommentSel.PerformClick()
-            Assert.Equal(";start LDX #0" & vbCrLf & ";  INX" & vbCrLf, fAssy.txtProgram.Text)
+            Assert.Equal(";start LDX #0" & vbCrLf & ";  INX", fAssy.txtProgram.Text)
             fAssy.ToolStripMenuItemUnCommentSel.PerformClick()
-            Assert.Equal("start LDX #0" & vbCrLf & "  INX" & vbCrLf & vbCrLf, fAssy.txtProgram.Text)
+            Assert.Equal("start LDX #0" & vbCrLf & "  INX", fAssy.txtProgram.Text)
 
-            fBasic.txtProgram.Text = "10 PRINT X" & vbCrLf & "20 END"
+            fBasic.txtProgram.Text = "10 PRINT X" & vbCrLf & "20 END" & vbCrLf
             fBasic.txtProgram.SelectAll()
             fBasic.ToolStripMenuItemCommentSel.PerformClick()
             Assert.Equal("!-10 PRINT X" & vbCrLf & "!-20 END" & vbCrLf, fBasic.txtProgram.Text)
             fBasic.ToolStripMenuItemUnCommentSel.PerformClick()
-            Assert.Equal("10 PRINT X" & vbCrLf & "20 END" & vbCrLf & vbCrLf, fBasic.txtProgram.Text)
+            Assert.Equal("10 PRINT X" & vbCrLf & "20 END" & vbCrLf, fBasic.txtProgram.Text)
+            fBasic.txtProgram.Text = "30 REM"
+            fBasic.ToolStripMenuItemUnCommentSel.PerformClick()
+            Assert.Equal("30 ", fBasic.txtProgram.Text)
         Finally
             CloseEditor(fAssy)
             CloseEditor(fLib)
