@@ -813,8 +813,9 @@ Public Class dlgCharEdit
 
     ''' <summary>
     ''' Parses the values on one assembler byte line. Decimal values go through Val. A value
-    ''' containing "$" is read as hex from its last two characters, so "$3C" gives 60. Unlike
-    ''' GetCharData, any other character is accepted into the pending value.
+    ''' containing "$" is read as hex from the digits after it, so "$3C" gives 60 and "$F" 15. A
+    ''' ";" comment after the values is dropped. Unlike GetCharData, any other character is
+    ''' accepted into the pending value.
     ''' </summary>
     Private Function GetAssyCharData(ByVal nLine As Integer) As chardata
         Dim strNext As String
@@ -833,6 +834,7 @@ Public Class dlgCharEdit
         ' right after "byte". For example, ".byte $3C, $42" becomes ".byte$3C,$42" and parsing
         ' starts at the "$".
         strNext = Replace(strNext, " ", "")
+        If InStr(strNext, ";") > 0 Then strNext = Strings.Left(strNext, InStr(strNext, ";") - 1)
         nPos = InStr(strNext, "byte", CompareMethod.Text) + 2
         If strNext(nPos + 1) = " " Then
             nPos = nPos + 2
@@ -849,7 +851,7 @@ Public Class dlgCharEdit
                 Case ","
                     Dim nData As Int32
                     If InStr(szCurrent, "$", CompareMethod.Text) > 0 Then
-                        szCurrent = Strings.Right(szCurrent, 2)
+                        szCurrent = Mid(szCurrent, InStr(szCurrent, "$") + 1)
                         nData = Convert.ToInt32(szCurrent, 16)
                     Else
                         nData = Val(szCurrent)
@@ -884,7 +886,7 @@ Public Class dlgCharEdit
             If nPos >= Len(strNext) Then
                 Dim nData As Int32
                 If InStr(szCurrent, "$", CompareMethod.Text) > 0 Then
-                    szCurrent = Strings.Right(szCurrent, 2)
+                    szCurrent = Mid(szCurrent, InStr(szCurrent, "$") + 1)
                     nData = Convert.ToInt32(szCurrent, 16)
                 Else
                     nData = Val(szCurrent)
@@ -1646,11 +1648,12 @@ Public Class dlgCharEdit
     End Sub
 
     ''' <summary>
-    ''' Listing imports run into m_oTempCharSet first and are copied into the main set only when the
-    ''' parse returns True. Mode 1 reads BASIC DATA lines and mode 2 reads assembler byte lines;
-    ''' other modes do nothing.
+    ''' Listing imports run into a fresh m_oTempCharSet first and are copied into the main set only
+    ''' when the parse returns True. Mode 1 reads BASIC DATA lines and mode 2 reads assembler byte
+    ''' lines; other modes do nothing.
     ''' </summary>
     Private Sub FromListingToolStripMenuItem1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FromListingToolStripMenuItem1.Click
+        m_oTempCharSet = New CCharSet
         Select Case FrmMain.ProgramMode
             Case 1 'BASIC
                 If FrmMain.dlgGetCharData.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -1772,9 +1775,8 @@ Public Class dlgCharEdit
             Dim oChar As CCharSet
             oChar = FrmMain.m_oCharSet
             If dlgCharDataGen.UseModded Then
-                ' Only codes 0 to 255 are checked for modification here; codes from 256 up are not
-                ' scanned in this branch.
-                For nIndex = 0 To 255
+                ' Every code, lowercase (256 up) included, is checked for modification here.
+                For nIndex = 0 To 519
                     If oChar.GetCharModded(nIndex) Then
                         szData = GenCharData(nStartLine, nIndex, bFormatOutput, bAddRem) & vbCrLf
                         ' The line number advances for every line, even in assembler mode where it

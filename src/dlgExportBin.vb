@@ -66,10 +66,16 @@ Public Class dlgExportBin
     If (txtLoadAddress.Text <> "<none>") Then
 
       If (szAddress <> "" AndAlso szAddress(0) = "$") Then
-        Dim szHex As String = Microsoft.VisualBasic.Right(txtLoadAddress.Text, Len(txtLoadAddress.Text) - 1)
+        Dim szHex As String = Microsoft.VisualBasic.Right(szAddress, Len(szAddress) - 1)
         Dim nHexAddress As Integer
-        ' Convert Hex to int.
-        nHexAddress = CType("&H" & szHex, Long)
+        ' Convert Hex to int. Text that is not hex, or too big, fails the range check below.
+        Try
+          nHexAddress = CType("&H" & szHex, Long)
+        Catch ex As InvalidCastException
+          nHexAddress = -1
+        Catch ex As OverflowException
+          nHexAddress = -1
+        End Try
         m_nLoadAddress = nHexAddress
       Else
         ' Try as decimal.

@@ -1,5 +1,6 @@
 ''' <summary>
-''' The memory window, the Screen Code Builder and Find / Find Next in a program window.
+''' The memory window, the Screen Code Builder, Find / Find Next in a program window, the
+''' character editor and the Export Binary dialog.
 ''' </summary>
 Public Class FormsTests
 
@@ -69,6 +70,55 @@ Public Class FormsTests
         Finally
             CloseEditor(frm)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub CharacterEditorReadsListingBytesAndWritesEditedCharacters()
+        Dim frm As frmProgram = OpenEditor("ASSY")
+        Dim oSet As CCharSet = Main().m_oCharSet
+        Dim oAsk As dlgGetCharDataFromAssy = Main().dlgGetCharDataFromAssy
+        Dim dlg As New dlgCharEdit(frm.txtProgram)
+        Try
+            frm.frmProgram_Activated(frm, EventArgs.Empty)
+            frm.txtProgram.Text = "chars .byte $3C,$F,$66,$66,$7E,$66,$66,0 ; A" & vbCrLf & "more .byte 1,2,3,4,5,6,7,8"
+            dlg.Show()
+            Answer(oAsk, Sub() oAsk.txtLabel.Text = "chars")
+            dlg.FromListingToolStripMenuItem1.PerformClick()
+            Assert.Equal(15, oSet.GetCharData(0, 1))
+            ' An edit made after that import stays when the next one reads another character
+            oSet.SetCharData(0, 1, 255)
+            Answer(oAsk, Sub()
+                             oAsk.txtLabel.Text = "more"
+                             oAsk.txtChar.Text = "1"
+                         End Sub)
+            dlg.FromListingToolStripMenuItem1.PerformClick()
+            Assert.Equal(New Byte() {255, 2}, {oSet.GetCharData(0, 1), oSet.GetCharData(1, 1)})
+            ' Modified characters, lowercase included, go to the listing
+            oSet.SetCharData(300, 0, 9)
+            WhileOpen(Sub() dlg.ToListingToolStripMenuItem1.PerformClick(),
+                      Sub(f)
+                          Dim dlgGen As dlgCharDataGen = TryCast(f, dlgCharDataGen)
+                          If dlgGen Is Nothing OrElse Not dlgGen.Visible Then Exit Sub
+                          dlgGen.chkAddREM.Checked = True
+                          dlgGen.OK_Button.PerformClick()
+                      End Sub)
+            Assert.Contains(" BYTE 9,", dlg.txtBuffer.Text)
+            Assert.Contains("; CHARACTER 300", dlg.txtBuffer.Text)
+        Finally
+            dlg.Close()
+            CloseEditor(frm)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ExportBinaryDialogReadsAHexLoadAddress()
+        Dim dlg As New dlgExportBin
+        dlg.Show()
+        dlg.txtFilename.Text = "out.bin" : dlg.txtLineNo.Text = "10" : dlg.txtGet.Text = "8"
+        dlg.txtLoadAddress.Text = " $1000"
+        dlg.OK_Button.PerformClick()
+        Assert.Equal(4096, dlg.LoadAddress)
+        Assert.Equal(DialogResult.OK, dlg.DialogResult)
     End Sub
 
 End Class
