@@ -1643,7 +1643,7 @@ LineComplete:
         nGetScreenCodeMode = scanMode.NormalMode
 
         'count number of { and } characters to make sure that they are both present
-        For nCounter = 1 To Len(sLine) - 1
+        For nCounter = 1 To Len(sLine)
             If Mid(sLine, nCounter, 1) = "{" Then
                 nNumOfOpeners = nNumOfOpeners + 1
             ElseIf Mid(sLine, nCounter, 1) = "}" Then
@@ -1686,7 +1686,8 @@ LineComplete:
                         Return -1
                     End If
 
-                    If IsNumeric(sToken(nStarPos - 1)) Then
+                    ' nStarPos is 1-based, so the character before the star is sToken(nStarPos - 2).
+                    If nStarPos > 1 AndAlso IsNumeric(sToken(nStarPos - 2)) Then
 
                         If DecodeLeftMultiplier(sToken) = False Then
                             Trace.WriteLine("error -1")
@@ -1937,9 +1938,11 @@ LineComplete:
         Dim bOK As Boolean = True
 
         bOK = True
-        ' Library bytes are stored from StartAddress - 2049 in m_byMemory until end of file;
-        ' StartAddress 8192 gives index 6143.
-        Dim nMemPos As Integer = m_oLibrary.StartAddress - 2049
+        ' Library bytes are stored from the library's StartAddress less this program's base
+        ' (m_byMemory index 0) until end of file; $7000 over a $1001 base gives index 24575. An
+        ' expansion chosen for this program (Generate and Launch) sets the base as in SaveBinary.
+        Dim nMemPos As Integer = m_oLibrary.StartAddress - StartAddress
+        If My.Settings.cfgUseDefaultStartAddress And m_szExp <> "" Then nMemPos = m_oLibrary.StartAddress - If(m_szExp = "Unexpanded", &H1001, If(m_szExp = "3kExpansion", &H401, &H1201))
 
         Try
 

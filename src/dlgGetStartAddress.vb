@@ -19,7 +19,7 @@ Public Class dlgGetStartAddress
                 Exit Try
             End If
 
-            ' A leading $ means hex. Anything else is parsed as decimal.
+            ' The address is hex, as the label asks, with or without a leading $.
             If strAddr(0) = "$" Then
                 ' hex
                 strAddr = Microsoft.VisualBasic.Strings.Right(strAddr, strAddr.Length - 1)
@@ -27,10 +27,10 @@ Public Class dlgGetStartAddress
                 ' digits fit, and "$FFFFFFFF" wraps to -1.
                 nAddr = Convert.ToInt32(strAddr, 16)
             Else
-                nAddr = Convert.ToInt32(strAddr, 10)
+                nAddr = Convert.ToInt32(strAddr, 16)
             End If
 
-            ' This catches negative decimal input such as "-1" and hex that wrapped below zero.
+            ' This catches hex that wrapped below zero.
             If nAddr < 0 Or nAddr > 65535 Then
                 IsOK = False
             End If

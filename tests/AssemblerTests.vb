@@ -102,6 +102,17 @@ Public Class AssemblerTests
         Assert.Equal(0, New cAssembler().Assemble("PRGMEM", ""))
         Assert.Equal(New Byte() {0, &HE, 8, &HA, 0, &H9E, &H20, &H28, &H35, &H31, &H32, &H30, &H29, 0, 0, 0, &HEA}, Ram(&H1000, 17))
         Assert.Equal(New Byte() {&HEA, &H60}, Ram(&H13FF, 2))
+
+        ' With no start address in the text, the dialog's hex address is used
+        Editor.txtProgram.Text = vbTab & "RTS"
+        WhileOpen(Sub() Editor.GenerateSYSToolStripMenuItem_Click(Nothing, EventArgs.Empty),
+                  Sub(f)
+                      Dim dlg As dlgGetStartAddress = TryCast(f, dlgGetStartAddress)
+                      If dlg Is Nothing OrElse Not dlg.Visible Then Exit Sub
+                      dlg.txtLoadAddress.Text = "1400"
+                      dlg.OK_Button.PerformClick()
+                  End Sub)
+        Assert.StartsWith("; 10 SYS (5120)", Editor.txtProgram.Text)
     End Sub
 
     Private Const LibSource As String = "CreateLibrary asmtestlib" & vbCrLf & vbCrLf & "*=$7000" & vbCrLf & vbCrLf &
@@ -132,6 +143,16 @@ Public Class AssemblerTests
         Dim szPrg As String = System.Text.Encoding.ASCII.GetString(File.ReadAllBytes(AutoPrg))
         Assert.Contains("49152,6", szPrg)
         Assert.Contains("28672", szPrg)
+
+        ' Saved with the BASIC RAM (the size question answered Yes), the library sits at $7000
+        My.Settings.cfgSaveBASICRam = True
+        Try
+            WhileOpen(Sub() Assert.True(oPrg.SaveBinary(True, "")),
+                      Sub(f) f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes")?.PerformClick())
+        Finally
+            My.Settings.Reload()
+        End Try
+        Assert.Equal(File.ReadAllBytes(My.Settings.cfgLibPath & "\asmtestlib.bin"), File.ReadAllBytes(AutoPrg).Skip(2 + &H7000 - &H1001).Take(17).ToArray())
     End Sub
 
     <Fact>
