@@ -551,6 +551,19 @@ Public Class cD64Image
         Return m_byImage(lAddress + 1)
     End Function
 
+    ''' <summary>
+    ''' Moves m_lImageIndex 32 bytes on to the next directory entry. After a sector's eighth entry
+    ''' it moves to the sector that the sector's link names, and returns False when the link's
+    ''' track is 0, the end of the chain.
+    ''' </summary>
+    Private Function NextDirEntry() As Boolean
+        m_lImageIndex += 32
+        If m_lImageIndex Mod 256 <> 0 Then Return True
+        If GetNextTrack(m_lImageIndex - 256) = 0 Then Return False
+        m_lImageIndex = GetBase(GetNextTrack(m_lImageIndex - 256), GetNextSector(m_lImageIndex - 256))
+        Return True
+    End Function
+
     Public Function GetPRGImage(szImageName As String) As Boolean
         Dim fsPRG As System.IO.FileStream
         Dim brPRG As System.IO.BinaryReader
@@ -596,13 +609,7 @@ Public Class cD64Image
                     'If yes, file the dirEntry
                     oDirEntries.Add(oDirEntry)
                 End If
-                m_lImageIndex += 32
-                ' After a sector's eighth entry its link (bytes 0 and 1) names the next directory
-                ' sector; track 0 ends the chain.
-                If m_lImageIndex Mod 256 = 0 Then
-                    If m_byImage(m_lImageIndex - 256) = 0 Then Exit Do
-                    m_lImageIndex = GetBase(m_byImage(m_lImageIndex - 256), m_byImage(m_lImageIndex - 255))
-                End If
+                If Not NextDirEntry() Then Exit Do
             End If
             bReadflag = Not oDirEntry.LastEntry
         Loop
@@ -649,13 +656,7 @@ Public Class cD64Image
             If Not oDirEntry.LastEntry Then
                 ' All types are kept here, so GetProgram indices then count every entry.
                 oDirEntries.Add(oDirEntry)
-                m_lImageIndex += 32
-                ' After a sector's eighth entry its link (bytes 0 and 1) names the next directory
-                ' sector; track 0 ends the chain.
-                If m_lImageIndex Mod 256 = 0 Then
-                    If m_byImage(m_lImageIndex - 256) = 0 Then Exit Do
-                    m_lImageIndex = GetBase(m_byImage(m_lImageIndex - 256), m_byImage(m_lImageIndex - 255))
-                End If
+                If Not NextDirEntry() Then Exit Do
             End If
             bReadflag = Not oDirEntry.LastEntry
         Loop
