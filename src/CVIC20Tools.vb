@@ -45,7 +45,7 @@ Public Class CVIC20Tools
             End If
             ' Digits are read from column 0 only, so a line with leading spaces records an empty
             ' number. The final loop, by contrast, skips leading spaces.
-            Do While IsNumeric(strLine.Chars(nPos)) And nPos < Len(strLine)
+            Do While nPos < Len(strLine) AndAlso IsNumeric(strLine.Chars(nPos))
                 sLineNumber &= strLine.Chars(nPos)
                 nPos += 1
             Loop
@@ -174,7 +174,7 @@ Public Class CVIC20Tools
                     nSpaces += 1
                 End While
                 nPos = nSpaces  'Position after spaces
-                While IsNumeric(strLine.Chars(nPos)) And nPos < Len(strLine)
+                While nPos < Len(strLine) AndAlso IsNumeric(strLine.Chars(nPos))
                     nPos += 1
                 End While
                 'Create an empty string, fill with enough spaces to place the line number, then add new line number as string

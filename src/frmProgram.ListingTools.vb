@@ -252,14 +252,15 @@ Partial Public Class frmProgram
             Dim nToIndex As Integer = 0
             Dim nGotoIndex As Integer = 0
             ' Only the first TO in the line is examined. When it belongs to GOTO, the two
-            ' characters before it are GO, so the four characters from nToIndex - 2 read GOTO,
-            ' compared without case under Option Compare Text.
+            ' characters before it are GO, so the four characters from nToIndex - 2 read GOTO;
+            ' when it belongs to STOP, the four from nToIndex - 1 read STOP. Both are compared
+            ' without case under Option Compare Text.
             nToIndex = InStr(szLine, "TO", CompareMethod.Text)
             nGotoIndex = InStr(szLine, "GOTO", CompareMethod.Text)
             'Check for TO
             If nToIndex > 0 Then
-                'Make sure this isn't a GOTO
-                If Mid(szLine, nToIndex - 2, 4) <> "GOTO" Then
+                'Make sure this isn't a GOTO or a STOP
+                If Mid(szLine, nToIndex - 2, 4) <> "GOTO" And Mid(szLine, nToIndex - 1, 4) <> "STOP" Then
                     'Stash the line (just incase)
                     szTheLine = szLines(i)
                     'Add to TO CT
@@ -474,10 +475,10 @@ Partial Public Class frmProgram
                     If IsNumeric(szLine.Chars(0)) Then
                         'Get the index to the first space
                         nSpaceIndex = 0
-                        ' The scan stops at the first non-digit, so nSpaceIndex becomes the length
-                        ' of the line number.
+                        ' The scan stops at the first non-digit or the line's end, so nSpaceIndex
+                        ' becomes the length of the line number.
                         If nSpaceIndex < Len(szLine) Then
-                            While IsNumeric(szLine.Chars(nSpaceIndex))
+                            While nSpaceIndex < Len(szLine) AndAlso IsNumeric(szLine.Chars(nSpaceIndex))
                                 nSpaceIndex = nSpaceIndex + 1
                             End While
                         End If

@@ -138,11 +138,15 @@ Public Class BasicTests
         File.Delete(szPrg)
         Dim frm As frmProgram = OpenEditor("BASIC")
         Try
-            frm.txtProgram.Text = "10 PRINT ""{clear}""" & vbCrLf & "20 PRINT ""{fred}"""
+            frm.txtProgram.Text = "10 PRINT ""{clear}""" & vbCrLf & "15 STOP" & vbCrLf & "20 PRINT ""{fred}"""
             Assert.Empty(WithDialogs(Sub() frm.GeneratePrgToFile("")))
             Assert.Contains(">> ERROR : Line 20 invalid control code fred", Main().txtTrace.Text)
             Assert.Contains(">> Generation finished with error(s)", Main().txtTrace.Text)
             Assert.False(File.Exists(szPrg))
+            Main().oTrace.Clear()
+            frm.CalcMemoryUsageToolStripMenuItem.PerformClick()
+            Assert.Contains(">> ERROR : Line 20 invalid control code fred", Main().txtTrace.Text)
+            Assert.DoesNotContain("FOR without NEXT", Main().txtTrace.Text)
         Finally
             CloseEditor(frm)
         End Try
@@ -152,13 +156,13 @@ Public Class BasicTests
     Public Sub RenumberMovesEachJumpTargetWithItsLine()
         Dim frm As frmProgram = OpenEditor("BASIC")
         Try
-            frm.txtProgram.Text = "5 X=5: ON X GOTO 5, 7" & vbCrLf & "7 GOSUB 9: PRINT ""9""" & vbCrLf & "9 RETURN"
+            frm.txtProgram.Text = "5 X=5: ON X GOTO 5, 7" & vbCrLf & "7 GOSUB 9: PRINT ""9""" & vbCrLf & "9 RETURN" & vbCrLf & "10"
             Answer(My.Forms.dlgRenumber, Sub()
                                              My.Forms.dlgRenumber.TxtStart.Text = "100"
                                              My.Forms.dlgRenumber.TxtIncrement.Text = "10"
                                          End Sub)
             frm.ToolStripMenuItemRenumber.PerformClick()
-            Assert.Equal({"100 X=5: ON X GOTO 100, 110", "110 GOSUB 120: PRINT ""9""", "120 RETURN"}, frm.txtProgram.Lines)
+            Assert.Equal({"100 X=5: ON X GOTO 100, 110", "110 GOSUB 120: PRINT ""9""", "120 RETURN", "130"}, frm.txtProgram.Lines)
         Finally
             CloseEditor(frm)
         End Try

@@ -29,10 +29,15 @@ Public Class EditorTests
             fBasic.txtProgram.Text = "30 REM"
             fBasic.ToolStripMenuItemUnCommentSel.PerformClick()
             Assert.Equal("30 ", fBasic.txtProgram.Text)
+            My.Settings.cfgSmartComment = True
+            fBasic.txtProgram.Text = "40"
+            fBasic.ToolStripMenuItemCommentSel.PerformClick()
+            Assert.Equal("40 REM", fBasic.txtProgram.Text)
         Finally
             CloseEditor(fAssy)
             CloseEditor(fLib)
             CloseEditor(fBasic)
+            My.Settings.Reload()
         End Try
     End Sub
 
